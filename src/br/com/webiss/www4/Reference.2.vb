@@ -1,0 +1,25 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+
+Namespace br.com.webiss.www4
+    
+    ''' <summary>
+    ''' Completion callback for ConsultarNfse. It lives in the www4 namespace, separate from the
+    ''' www3 delegate of the same name.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3056.0")>  _
+    Public Delegate Sub ConsultarNfseCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultarNfseCompletedEventArgs)
+    
+    ''' <summary>
+    ''' Completion callback for ConsultarSituacaoLoteRps in the www4 namespace.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3056.0")>  _
+    Public Delegate Sub ConsultarSituacaoLoteRpsCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultarSituacaoLoteRpsCompletedEventArgs)
+    
+End Namespace
