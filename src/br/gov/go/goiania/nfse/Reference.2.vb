@@ -9,5 +9,8 @@ Namespace br.gov.go.goiania.nfse
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3056.0")>  _
     Public Delegate Sub ConsultarNfseRpsCompletedEventHandler(ByVal sender As Object, ByVal e As ConsultarNfseRpsCompletedEventArgs)
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3056.0")>
+    Public Delegate Sub GerarNfseCompletedEventHandler(ByVal sender As Object, ByVal e As GerarNfseCompletedEventArgs)
+
     
 End Namespace
