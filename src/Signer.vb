@@ -13,7 +13,10 @@ Public Class Signer
         b = Encoding.Default.GetBytes(inputStr.ToCharArray)
         cms = New CmsProcessableByteArray(b)
 
-        Return Nothing
+        Dim gen As New CmsSignedDataGenerator()
+        gen.AddSigner(Org.BouncyCastle.Security.DotNetUtilities.GetKeyPair(Cert.PrivateKey).Private, Org.BouncyCastle.Security.DotNetUtilities.FromX509Certificate(Cert), CmsSignedGenerator.DigestSha256)
+
+        Return Encoding.Default.GetString(gen.Generate(cms, True).GetEncoded())
     End Function
 
     Public Function Verify(ByVal signature As String, ByVal Cert As X509Certificate2) As Boolean

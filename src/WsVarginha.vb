@@ -54,7 +54,7 @@ Public Class WsVarginha
         Try
             SetupWS(methods)
             oConsultaProtocoloOut = methods.CONSULTAPROTOCOLO(oConsultaProtocoloIn)
-            xmlOut = Serializar(oConsultaProtocoloOut, GetType(br.com.etransparencia.nfe.Sdt_ProcessarpsOut))
+            xmlOut = Serializar(oConsultaProtocoloOut, GetType(br.com.etransparencia.nfe.SDT_ConsultaProtocoloOut))
             Return True
         Catch ex As Exception
             msgError = ex.Message

@@ -201,6 +201,8 @@ Public Class WsWebiss
             SetupWS(methodsObj)
 
             Dim type = methodsObj.GetType()
+            ' ABRASF 2.0x proxies (nfse.asmx) lack ConsultarNfse; ConsultarNfseServicoPrestado replaces it.
+            If type.GetMethod(metodo) Is Nothing Then metodo = "ConsultarNfseServicoPrestado"
 
             type.InvokeMember("Timeout", Reflection.BindingFlags.SetProperty, Nothing, methodsObj, New Object() {300000})
 
@@ -250,6 +252,8 @@ Public Class WsWebiss
             SetupWS(methodsObj)
 
             Dim type = methodsObj.GetType()
+            ' ABRASF 2.0x proxies lack ConsultarSituacaoLoteRps; their ConsultarLoteRps reply holds Situacao.
+            If type.GetMethod(metodo) Is Nothing Then metodo = "ConsultarLoteRps"
 
             type.InvokeMember("Timeout", Reflection.BindingFlags.SetProperty, Nothing, methodsObj, New Object() {300000})
 

@@ -959,4 +959,98 @@ Namespace br.com.nfeosasco.www
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3056.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://schemas.datacontract.org/2004/07/Eissnfe.Negocio.WebServices.Mensagem"),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(CancelamentoNotaFiscalRequest)),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(EmissaoNotaFiscalRequest))>  _
+    Public Class RequestBase
+    End Class
+    
+    ''' <summary>
+    ''' Homologacao has no Specified partner, so it is always sent.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3056.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://schemas.datacontract.org/2004/07/Eissnfe.Negocio.WebServices.Mensagem")>  _
+    Public Class CancelamentoNotaFiscalRequest
+        Inherits RequestBase
+        
+        Private chaveAutenticacaoField As String
+        
+        Private homologacaoField As Boolean
+        
+        Private numeroNotaField As String
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
+        Public Property ChaveAutenticacao() As String
+            Get
+                Return Me.chaveAutenticacaoField
+            End Get
+            Set
+                Me.chaveAutenticacaoField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property Homologacao() As Boolean
+            Get
+                Return Me.homologacaoField
+            End Get
+            Set
+                Me.homologacaoField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
+        Public Property NumeroNota() As String
+            Get
+                Return Me.numeroNotaField
+            End Get
+            Set
+                Me.numeroNotaField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3056.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://schemas.datacontract.org/2004/07/Eissnfe.Negocio.WebServices.Mensagem")>  _
+    Public Class EmissaoNotaFiscalResponse
+        Inherits ResponseBase
+        
+        Private notaFiscalGeradaField As NotaFiscalGeradaDTO
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
+        Public Property NotaFiscalGerada() As NotaFiscalGeradaDTO
+            Get
+                Return Me.notaFiscalGeradaField
+            End Get
+            Set
+                Me.notaFiscalGeradaField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3056.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://schemas.datacontract.org/2004/07/Eissnfe.Negocio.WebServices.Mensagem")>  _
+    Public Class CancelamentoNotaFiscalResponse
+        Inherits ResponseBase
+    End Class
+    
 End Namespace

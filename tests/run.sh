@@ -1,0 +1,45 @@
+#!/usr/bin/env bash
+# Builds the library, the example, the tests and the stand-in; makes and imports the test
+# certificate; starts the stand-in; runs the tests under Mono (Xvfb for the windows).
+# Needs what .ci/run installs: dotnet, mono-complete, xvfb, openssl and the pt_BR.ISO-8859-1 locale.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+# Code page 1252 for Encoding.Default, as on the hosts' Windows; backslash paths as on Windows.
+export LANG=pt_BR.ISO-8859-1 LC_ALL=pt_BR.ISO-8859-1 MONO_IOMAP=all
+W=$PWD/tests/work
+mkdir -p "$W"
+
+if [ ! -f "$W/teste.pfx" ]; then
+  openssl req -x509 -newkey rsa:2048 -nodes -keyout "$W/teste.key" -out "$W/teste.pem" -days 3650 \
+    -subj "/CN=EMPRESA TESTE LTDA:12345678000195/O=ICP-Brasil/C=BR" \
+    -addext "keyUsage=digitalSignature,nonRepudiation,keyEncipherment" -addext "extendedKeyUsage=clientAuth,emailProtection"
+  openssl pkcs12 -export -legacy -in "$W/teste.pem" -inkey "$W/teste.key" -out "$W/teste.pfx" -passout pass:1234
+  openssl x509 -in "$W/teste.pem" -outform der -out "$W/teste.cer"
+  certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null
+  certmgr -add -c My "$W/teste.cer" > /dev/null
+  cert-sync --user "$W/teste.pem" > /dev/null
+fi
+export NFSE_TEST_SERIAL=$(openssl x509 -in "$W/teste.pem" -noout -serial | cut -d= -f2)
+
+dotnet build example/Exemplo.vbproj -nologo -v q -o "$W/bin"
+dotnet build tests/InteropNFSe.Tests/InteropNFSe.Tests.vbproj -nologo -v q -o "$W/bin"
+dotnet build stubs/StandIn/StandIn.vbproj -nologo -v q -o "$W/standin"
+
+dotnet "$W/standin/StandIn.dll" "$W/bin/InteropNFSe.dll" 18080 "$W/standin-state" > "$W/standin.log" 2>&1 &
+STANDIN=$!
+trap 'kill $STANDIN 2>/dev/null || true' EXIT
+for _ in $(seq 100); do grep -q "listening" "$W/standin.log" && break; sleep 0.2; done
+cert-sync --user "$W/standin-state/ca.crt" > /dev/null
+export http_proxy=http://127.0.0.1:18080
+
+set +e
+xvfb-run -a mono "$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe)" \
+  "$W/bin/InteropNFSe.Tests.dll" -noshadow -xml "$W/resultado.xml"
+rc=$?
+set -e
+python3 - "$W/resultado.xml" <<'PY' || true
+import sys, xml.etree.ElementTree as E
+a = E.parse(sys.argv[1]).getroot().find('assembly')
+print(f"{a.get('passed')} passed, {a.get('failed')} failed, {a.get('skipped')} skipped")
+PY
+exit $rc
