@@ -79,11 +79,11 @@ Public Class CertificatePicker
 
 	Private Function FormatIssuer(ByVal value As String) As String
 		Dim cnPos As Integer = value.IndexOf("CN=")
-		Dim commaPos As Integer = value.IndexOf(",")
+		Dim commaPos As Integer = value.IndexOf(",", cnPos)
 		If commaPos < 0 Then
-			Return Strings.Right(value, Len(value) - 3)
+			Return Mid(value, cnPos + 4)
 		Else
-			Return Mid(value, cnPos + 4, commaPos - 3)
+			Return Mid(value, cnPos + 4, commaPos - cnPos - 3)
 		End If
 	End Function
 

@@ -39,4 +39,41 @@ Public Class CertificadoTests
         Assert.False(s.Verify(New String(c), cs.GetCertificate()))
     End Sub
 
+    ''' <summary>
+    ''' Drives the open picker from a timer: checks that it lists the store, picks the test
+    ''' certificate's row and presses the given button.
+    ''' </summary>
+    Private Shared Function EscolherNoDialogo(ByVal botao As String) As CertificateSelector
+        Dim cs As New CertificateSelector()
+        Dim linhas = -1
+        Dim emissor = ""
+        Using t As New Timer() With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of CertificatePicker)().FirstOrDefault()
+                                   If f Is Nothing Then Return
+                                   t.Stop()
+                                   Dim grade = CType(f.Controls.Find("DgCerts", True)(0), DataGridView)
+                                   linhas = grade.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+                                   Dim linha = grade.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "EMPRESA TESTE LTDA")
+                                   emissor = CStr(linha.Cells(1).Value)
+                                   grade.CurrentCell = linha.Cells(0)
+                                   CType(f.Controls.Find(botao, True)(0), Button).PerformClick()
+                               End Sub
+            t.Start()
+            cs.WithUI_OLD()
+        End Using
+        Using store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
+            store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadOnly)
+            Assert.Equal(store.Certificates.Count, linhas)
+        End Using
+        Assert.Equal("EMPRESA TESTE LTDA:12345678000195", emissor)
+        Return cs
+    End Function
+
+    <Fact>
+    Public Sub WithUI_OLD_OkDevolveALinhaEscolhida_CancelarNenhum()
+        Assert.Equal(Serial, EscolherNoDialogo("BtnOk").GetSerialNumber())
+        Assert.Null(EscolherNoDialogo("BtnCancel").GetCertificate())
+    End Sub
+
 End Class
