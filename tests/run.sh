@@ -12,7 +12,7 @@ mkdir -p "$W"
 if [ ! -f "$W/teste.pfx" ]; then
   openssl req -x509 -newkey rsa:2048 -nodes -keyout "$W/teste.key" -out "$W/teste.pem" -days 3650 \
     -subj "/CN=EMPRESA TESTE LTDA:12345678000195/O=ICP-Brasil/C=BR" \
-    -addext "keyUsage=digitalSignature,nonRepudiation,keyEncipherment" -addext "extendedKeyUsage=clientAuth,emailProtection"
+    -addext "keyUsage=digitalSignature,nonRepudiation,keyEncipherment" -addext "extendedKeyUsage=clientAuth,emailProtection" 2> /dev/null
   openssl pkcs12 -export -legacy -in "$W/teste.pem" -inkey "$W/teste.key" -out "$W/teste.pfx" -passout pass:1234
   openssl x509 -in "$W/teste.pem" -outform der -out "$W/teste.cer"
   certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null

@@ -84,15 +84,16 @@ Module Program
             Try
                 Dim s As Stream = client.GetStream()
                 Dim r As New HttpReader(s)
-                Dim serial = ""
+                Dim serial = "", tunnelHost As String = Nothing
                 Do
                     Dim req = r.ReadHead()
                     If req Is Nothing Then Exit Do
                     If req.Method = "CONNECT" Then
                         Send(s, "HTTP/1.1 200 Connection established" & vbCrLf & vbCrLf, Nothing)
+                        tunnelHost = req.Target.Split(":"c)(0)
                         Dim ssl As New SslStream(s, False)
                         ssl.AuthenticateAsServer(New SslServerAuthenticationOptions With {
-                            .ServerCertificate = HostCert(req.Target.Split(":"c)(0)),
+                            .ServerCertificate = HostCert(tunnelHost),
                             .ClientCertificateRequired = True,
                             .RemoteCertificateValidationCallback = Function(a, b, c, d) True})
                         If ssl.RemoteCertificate IsNot Nothing Then serial = ssl.RemoteCertificate.GetSerialNumberString()
@@ -103,11 +104,11 @@ Module Program
                     If req.Header("Expect").ToLowerInvariant() = "100-continue" Then Send(s, "HTTP/1.1 100 Continue" & vbCrLf & vbCrLf, Nothing)
                     Dim body = r.ReadBody(req)
                     Dim status = 200, contentType = "text/xml; charset=utf-8"
-                    Dim answer As String = Handle(req, body, serial, status, contentType)
+                    Dim answer As String = Handle(req, body, If(tunnelHost, req.Header("Host").Split(":"c)(0)), serial, status, contentType)
                     Console.Error.WriteLine($"StandIn: {req.Method} {req.Target} -> {status}")
                     Dim bytes = Encoding.UTF8.GetBytes(answer)
                     Send(s, $"HTTP/1.1 {status} {If(status = 200, "OK", "Internal Server Error")}{vbCrLf}Content-Type: {contentType}{vbCrLf}" &
-                            $"Content-Length: {bytes.Length}{vbCrLf}Connection: keep-alive{vbCrLf}{vbCrLf}", bytes)
+                            $"Content-Length: {bytes.Length}{vbCrLf}Connection: keep-alive{vbCrLf}{vbCrLf}", If(req.Method = "HEAD", Nothing, bytes))
                     If req.Header("Connection").ToLowerInvariant() = "close" Then Exit Do
                 Loop
             Catch ex As Exception
@@ -123,7 +124,7 @@ Module Program
         s.Flush()
     End Sub
 
-    Private Function Handle(req As HttpRequestHead, body As Byte(), serial As String, ByRef status As Integer, ByRef contentType As String) As String
+    Private Function Handle(req As HttpRequestHead, body As Byte(), host As String, serial As String, ByRef status As Integer, ByRef contentType As String) As String
         Dim path = req.Target
         If path.StartsWith("http://", StringComparison.OrdinalIgnoreCase) OrElse path.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then path = New Uri(path).AbsolutePath
         path = path.Split("?"c)(0)
@@ -143,7 +144,9 @@ Module Program
             Dim action = req.Header("SOAPAction")
             Dim m = System.Text.RegularExpressions.Regex.Match(ct, "action=""?([^"";]*)")
             If m.Success Then action = m.Groups(1).Value
-            Return Soap.Answer(envelope, action.Trim(""""c), serial, status, contentType)
+            SyncLock Soap.Operations ' one answer at a time: the metadata is shared by all connections
+                Return Soap.Answer(envelope, action.Trim(""""c), host, serial, status, contentType)
+            End SyncLock
         End If
         ' Any other POST: the posted text itself (multipart parts, form fields, or the raw body).
         Dim text = Encoding.UTF8.GetString(body)

@@ -136,7 +136,7 @@ Public Module Soap
     End Function
 
     ' ---- the answer ----
-    Public Function Answer(envelope As XDocument, action As String, serial As String, ByRef status As Integer, ByRef contentType As String) As String
+    Public Function Answer(envelope As XDocument, action As String, host As String, serial As String, ByRef status As Integer, ByRef contentType As String) As String
         Dim envNs = envelope.Root.Name.Namespace
         If envNs.NamespaceName = Soap12 Then contentType = "application/soap+xml; charset=utf-8"
         Dim body = envelope.Root.Element(envNs + "Body")
@@ -145,12 +145,25 @@ Public Module Soap
         Dim cands = Operations.Where(Function(o) o.Request = first.Name).ToList()
         If cands.Count = 0 Then Return Fault(envNs, $"StandIn: no operation of the proxies has the request element {{{first.Name.NamespaceName}}}{first.Name.LocalName}", status)
         If cands.Any(Function(o) o.Action = action) Then cands = cands.Where(Function(o) o.Action = action).ToList()
+        ' Several proxies may share a request element: prefer the one whose (web reference) namespace names the
+        ' host and whose parameters the request carries; among equals the fullest answer, which the others read too.
         Dim parts = If(cands(0).Bare, body.Elements(), first.Elements()).Select(Function(p) Deref(p, body)).ToList()
         Dim names = parts.Select(Function(p) p.Name.LocalName).ToList()
-        Dim op = cands.OrderByDescending(Function(o) o.Method.GetParameters().Count(Function(p) names.Contains(PartName(p)))).First()
-        Dim c As New Ctx With {.Op = op, .Serial = serial,
-            .Payload = String.Concat(parts.Select(Function(p) p.Value)),
-            .Nodes = parts.SelectMany(Function(p) p.Elements()).ToList()}
+        Dim labels = host.ToLowerInvariant().Split("."c)
+        Dim best = cands.GroupBy(Function(o) 100 * If(o.Method.ReflectedType.Namespace, "").ToLowerInvariant().Split("."c).Count(Function(x) labels.Contains(x)) +
+                                             o.Method.GetParameters().Count(Function(p) names.Contains(PartName(p)))).OrderByDescending(Function(g) g.Key).First()
+        Dim c As New Ctx With {.Serial = serial, .Payload = String.Concat(parts.Select(Function(p) p.Value)),
+                               .Nodes = parts.SelectMany(Function(p) p.Elements()).ToList()}
+        Try
+            Return best.Select(Function(o) Build(o, envelope, c)).OrderByDescending(Function(a) a.Length).First()
+        Catch ex As Exception
+            Return Fault(envNs, "StandIn: " & ex.Message, status)
+        End Try
+    End Function
+
+    Private Function Build(op As SoapOperation, envelope As XDocument, c As Ctx) As String
+        c.Op = op
+        Dim envNs = envelope.Root.Name.Namespace
         Dim wrapper = If(op.Bare, New XElement("x"), New XElement(XName.Get(op.ResponseName, op.ResponseNs)))
         If op.Encoded Then wrapper.SetAttributeValue(envNs + "encodingStyle", EncNs.NamespaceName)
         Dim m = op.Method
@@ -323,6 +336,7 @@ Public Module Soap
 
     ' A qualified type name for xsi:type / soapenc:arrayType, declaring its prefix on e when needed.
     Private Function TypeRef(e As XElement, t As Type, c As Ctx) As String
+        If t.FullName = "System.Object" Then Return "xsd:string"
         If IsScalar(t) AndAlso Not t.IsEnum Then Return "xsd:" & XmlTypeName(t)
         e.SetAttributeValue(XNamespace.Xmlns + "q1", TypeNs(t, c))
         Return "q1:" & XmlTypeName(t)
