@@ -254,7 +254,7 @@ Public Class WsPatos
             Dim a_rps() As WebReferencePatosDeMinasHomologacao.eISSWService_RPSInfo
 
             Try
-                SetupWS_Homologacao(DirectCast(methods, WebReferencePatosDeMinasHomologacao.eISSWService))
+                SetupWS_Homologacao(TryCast(methods, WebReferencePatosDeMinasHomologacao.eISSWService))
 
                 senha = sX.ObterValorTagXml(xmlIn, "ProcessaRPS", "senha")
 
@@ -317,7 +317,7 @@ Public Class WsPatos
             Dim a_rps() As WebReferencePatoDeMinas.eISSWService_RPSInfo
 
             Try
-                SetupWS(DirectCast(methods, WebReferencePatoDeMinas.eISSWService))
+                SetupWS(TryCast(methods, WebReferencePatoDeMinas.eISSWService))
 
                 senha = sX.ObterValorTagXml(xmlIn, "ProcessaRPS", "senha")
 
@@ -380,7 +380,7 @@ Public Class WsPatos
     Public Overrides Function Cancelar(ByVal xmlIn As String) As Boolean
         'cancelamento Notas
         If isHomologacao Then
-            SetupWS_Homologacao(DirectCast(methods, WebReferencePatosDeMinasHomologacao.eISSWService))
+            SetupWS_Homologacao(TryCast(methods, WebReferencePatosDeMinasHomologacao.eISSWService))
 
             Dim sX As New XmlUtil()
             Dim notnumber As Long
@@ -421,7 +421,7 @@ Public Class WsPatos
                 Return True
             End If
         Else
-            SetupWS(DirectCast(methods, WebReferencePatoDeMinas.eISSWService))
+            SetupWS(TryCast(methods, WebReferencePatoDeMinas.eISSWService))
 
             Dim sX As New XmlUtil()
             Dim notnumber As Long
