@@ -17,7 +17,6 @@ if [ ! -f "$W/teste.pfx" ]; then
   openssl x509 -in "$W/teste.pem" -outform der -out "$W/teste.cer"
   certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null
   certmgr -add -c My "$W/teste.cer" > /dev/null
-  cert-sync --user "$W/teste.pem" > /dev/null
 fi
 export NFSE_TEST_SERIAL=$(openssl x509 -in "$W/teste.pem" -noout -serial | cut -d= -f2)
 
@@ -29,12 +28,17 @@ dotnet "$W/standin/StandIn.dll" "$W/bin/InteropNFSe.dll" 18080 "$W/standin-state
 STANDIN=$!
 trap 'kill $STANDIN 2>/dev/null || true' EXIT
 for _ in $(seq 100); do grep -q "listening" "$W/standin.log" && break; sleep 0.2; done
-cert-sync --user "$W/standin-state/ca.crt" > /dev/null
+# cert-sync replaces the user's trusted roots: the stand-in's CA and the test certificate, which
+# Signer.Verify checks as a chain, go together.
+cat "$W/teste.pem" "$W/standin-state/ca.crt" > "$W/confianca.pem"
+cert-sync --user "$W/confianca.pem" > /dev/null
 export http_proxy=http://127.0.0.1:18080
 
+rm -f "$W/resultado.xml"
 set +e
+# One test at a time: Mono's Windows Forms is not thread-safe.
 xvfb-run -a mono "$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe)" \
-  "$W/bin/InteropNFSe.Tests.dll" -noshadow -xml "$W/resultado.xml"
+  "$W/bin/InteropNFSe.Tests.dll" -noshadow -parallel none -xml "$W/resultado.xml"
 rc=$?
 set -e
 python3 - "$W/resultado.xml" <<'PY' || true

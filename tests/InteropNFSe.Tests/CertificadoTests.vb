@@ -45,8 +45,12 @@ Public Class CertificadoTests
     ''' </summary>
     Private Shared Function EscolherNoDialogo(ByVal botao As String) As CertificateSelector
         Dim cs As New CertificateSelector()
+        Dim store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
+        store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadOnly)
+        Dim certificados = store.Certificates.Cast(Of Security.Cryptography.X509Certificates.X509Certificate2)().ToList()
+        Dim indice = certificados.FindIndex(Function(c) c.SerialNumber = Serial)
         Dim linhas = -1
-        Dim emissor = ""
+        Dim celulas() As Object = Nothing
         Using t As New Timer() With {.Interval = 200}
             AddHandler t.Tick, Sub()
                                    Dim f = Application.OpenForms.OfType(Of CertificatePicker)().FirstOrDefault()
@@ -54,19 +58,16 @@ Public Class CertificadoTests
                                    t.Stop()
                                    Dim grade = CType(f.Controls.Find("DgCerts", True)(0), DataGridView)
                                    linhas = grade.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
-                                   Dim linha = grade.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "EMPRESA TESTE LTDA")
-                                   emissor = CStr(linha.Cells(1).Value)
-                                   grade.CurrentCell = linha.Cells(0)
+                                   celulas = grade.Rows(indice).Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value).ToArray()
+                                   grade.CurrentCell = grade.Rows(indice).Cells(0)
                                    CType(f.Controls.Find(botao, True)(0), Button).PerformClick()
                                End Sub
             t.Start()
             cs.WithUI_OLD()
         End Using
-        Using store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
-            store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadOnly)
-            Assert.Equal(store.Certificates.Count, linhas)
-        End Using
-        Assert.Equal("EMPRESA TESTE LTDA:12345678000195", emissor)
+        Assert.Equal(certificados.Count, linhas)
+        Assert.Equal({"EMPRESA TESTE LTDA", "EMPRESA TESTE LTDA:12345678000195"}, celulas.Take(2).Cast(Of String)())
+        Assert.Equal(certificados(indice).NotAfter, celulas(3))
         Return cs
     End Function
 
