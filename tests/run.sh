@@ -29,8 +29,10 @@ STANDIN=$!
 trap 'kill $STANDIN 2>/dev/null || true' EXIT
 for _ in $(seq 100); do grep -q "listening" "$W/standin.log" && break; sleep 0.2; done
 # cert-sync replaces the user's trusted roots: the stand-in's CA and the test certificate, which
-# Signer.Verify checks as a chain, go together.
+# Signer.Verify checks as a chain, go together. Its BTLS store names files by subject hash and,
+# replacing a root of the same subject made by an earlier run, deletes the new one: start empty.
 cat "$W/teste.pem" "$W/standin-state/ca.crt" > "$W/confianca.pem"
+rm -rf ~/.config/.mono/new-certs/Trust
 cert-sync --user "$W/confianca.pem" > /dev/null
 export http_proxy=http://127.0.0.1:18080
 
