@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Builds the library, the example, the tests and the stand-in; makes and imports the test
+# Builds the library, the example, the tests and the stand-in; imports the test
 # certificate; starts the stand-in; runs the tests under Mono (Xvfb for the windows).
 # Needs what .ci/run installs: dotnet, mono-complete, xvfb, openssl and the pt_BR.ISO-8859-1 locale.
 set -euo pipefail
@@ -9,15 +9,13 @@ export LANG=pt_BR.ISO-8859-1 LC_ALL=pt_BR.ISO-8859-1 MONO_IOMAP=all
 W=$PWD/tests/work
 mkdir -p "$W"
 
-if [ ! -f "$W/teste.pfx" ]; then
-  openssl req -x509 -newkey rsa:2048 -nodes -keyout "$W/teste.key" -out "$W/teste.pem" -days 3650 \
-    -subj "/CN=EMPRESA TESTE LTDA:12345678000195/O=ICP-Brasil/C=BR" \
-    -addext "keyUsage=digitalSignature,nonRepudiation,keyEncipherment" -addext "extendedKeyUsage=clientAuth,emailProtection" 2> /dev/null
-  openssl pkcs12 -export -legacy -in "$W/teste.pem" -inkey "$W/teste.key" -out "$W/teste.pfx" -passout pass:1234
-  openssl x509 -in "$W/teste.pem" -outform der -out "$W/teste.cer"
-  certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null
-  certmgr -add -c My "$W/teste.cer" > /dev/null
-fi
+# The test certificate is fixed: Mono loses the private key of a certificate in its store when a
+# key parameter is a byte shorter than usual, which a key made on each run would sometimes be.
+openssl pkcs12 -export -legacy -in tests/certificado/teste.pem -out "$W/teste.pfx" -passout pass:1234
+openssl x509 -in tests/certificado/teste.pem -out "$W/teste.pem"
+openssl x509 -in tests/certificado/teste.pem -outform der -out "$W/teste.cer"
+certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null
+certmgr -add -c My "$W/teste.cer" > /dev/null
 export NFSE_TEST_SERIAL=$(openssl x509 -in "$W/teste.pem" -noout -serial | cut -d= -f2)
 
 dotnet build example/Exemplo.vbproj -nologo -v q -o "$W/bin"
