@@ -24,8 +24,9 @@ Module Exemplo
 
         Dim ws As InteropNFSe.WS = uc.Ws
         If ws Is Nothing Then
-            Dim tipo = GetType(InteropNFSe.WS).Assembly.GetType("InteropNFSe." & args(1), True, True)
-            ws = Activator.CreateInstance(tipo, uc.CertificateSelector)
+            ' Its constructor takes the selector, the selector and the city, or nothing.
+            Dim construtor = GetType(InteropNFSe.WS).Assembly.GetType("InteropNFSe." & args(1), True, True).GetConstructors()(0)
+            ws = construtor.Invoke(New Object() {uc.CertificateSelector, args(1)}.Take(construtor.GetParameters().Length).ToArray())
             ws.proxyUser = If(Environment.GetEnvironmentVariable("NFSE_PROXY_USER"), "")
             ws.proxyPassword = If(Environment.GetEnvironmentVariable("NFSE_PROXY_PASSWORD"), "")
             ws.isHomologacao = (args(2).ToUpper() = "S")
