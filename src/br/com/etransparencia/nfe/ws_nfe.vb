@@ -16,10 +16,6 @@ Namespace br.com.etransparencia.nfe
     Public Class ws_nfe
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
-        Private PROCESSARPSOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private CONSULTAPROTOCOLOOperationCompleted As System.Threading.SendOrPostCallback
-        
         Private useDefaultCredentialsSetExplicitly As Boolean
         
         '''<remarks/>
@@ -58,12 +54,6 @@ Namespace br.com.etransparencia.nfe
             End Set
         End Property
         
-        '''<remarks/>
-        Public Event PROCESSARPSCompleted As PROCESSARPSCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event CONSULTAPROTOCOLOCompleted As CONSULTAPROTOCOLOCompletedEventHandler
-        
         ''' <summary>
         ''' Request element ws_nfe.PROCESSARPS holding Sdt_processarpsin; reply element
         ''' ws_nfe.PROCESSARPSResponse holding Sdt_processarpsout; all qualified in "NFe".
@@ -74,26 +64,6 @@ Namespace br.com.etransparencia.nfe
             Return CType(results(0),Sdt_ProcessarpsOut)
         End Function
         
-        '''<remarks/>
-        Public Overloads Sub PROCESSARPSAsync(ByVal Sdt_processarpsin As Sdt_ProcessarpsIn)
-            Me.PROCESSARPSAsync(Sdt_processarpsin, Nothing)
-        End Sub
-        
-        '''<remarks/>
-        Public Overloads Sub PROCESSARPSAsync(ByVal Sdt_processarpsin As Sdt_ProcessarpsIn, ByVal userState As Object)
-            If (Me.PROCESSARPSOperationCompleted Is Nothing) Then
-                Me.PROCESSARPSOperationCompleted = AddressOf Me.OnPROCESSARPSOperationCompleted
-            End If
-            Me.InvokeAsync("PROCESSARPS", New Object() {Sdt_processarpsin}, Me.PROCESSARPSOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnPROCESSARPSOperationCompleted(ByVal arg As Object)
-            If (Not (Me.PROCESSARPSCompletedEvent) Is Nothing) Then
-                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-                RaiseEvent PROCESSARPSCompleted(Me, New PROCESSARPSCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-            End If
-        End Sub
-        
         ''' <summary>
         ''' Request element ws_nfe.CONSULTAPROTOCOLO holding Sdt_consultaprotocoloin; reply element
         ''' ws_nfe.CONSULTAPROTOCOLOResponse holding Sdt_consultaprotocoloout; all qualified in "NFe".
@@ -103,31 +73,6 @@ Namespace br.com.etransparencia.nfe
             Dim results() As Object = Me.Invoke("CONSULTAPROTOCOLO", New Object() {Sdt_consultaprotocoloin})
             Return CType(results(0),SDT_ConsultaProtocoloOut)
         End Function
-        
-        '''<remarks/>
-        Public Overloads Sub CONSULTAPROTOCOLOAsync(ByVal Sdt_consultaprotocoloin As SDT_ConsultaProtocoloIn)
-            Me.CONSULTAPROTOCOLOAsync(Sdt_consultaprotocoloin, Nothing)
-        End Sub
-        
-        '''<remarks/>
-        Public Overloads Sub CONSULTAPROTOCOLOAsync(ByVal Sdt_consultaprotocoloin As SDT_ConsultaProtocoloIn, ByVal userState As Object)
-            If (Me.CONSULTAPROTOCOLOOperationCompleted Is Nothing) Then
-                Me.CONSULTAPROTOCOLOOperationCompleted = AddressOf Me.OnCONSULTAPROTOCOLOOperationCompleted
-            End If
-            Me.InvokeAsync("CONSULTAPROTOCOLO", New Object() {Sdt_consultaprotocoloin}, Me.CONSULTAPROTOCOLOOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnCONSULTAPROTOCOLOOperationCompleted(ByVal arg As Object)
-            If (Not (Me.CONSULTAPROTOCOLOCompletedEvent) Is Nothing) Then
-                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-                RaiseEvent CONSULTAPROTOCOLOCompleted(Me, New CONSULTAPROTOCOLOCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-            End If
-        End Sub
-        
-        '''<remarks/>
-        Public Shadows Sub CancelAsync(ByVal userState As Object)
-            MyBase.CancelAsync(userState)
-        End Sub
         
         Private Function IsLocalFileSystemWebService(ByVal url As String) As Boolean
             If ((url Is Nothing)  _

@@ -20,12 +20,6 @@ Namespace br.com.sigiss.itapira
     Public Class WebServiceSigISS
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
-        Private GerarNotaOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private ConsultarNotaPrestadorOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private CancelarNotaOperationCompleted As System.Threading.SendOrPostCallback
-        
         Private useDefaultCredentialsSetExplicitly As Boolean
         
         '''<remarks/>
@@ -65,41 +59,12 @@ Namespace br.com.sigiss.itapira
         End Property
         
         '''<remarks/>
-        Public Event GerarNotaCompleted As GerarNotaCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event ConsultarNotaPrestadorCompleted As ConsultarNotaPrestadorCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event CancelarNotaCompleted As CancelarNotaCompletedEventHandler
-        
-        '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:sigiss_ws#GerarNota", RequestNamespace:="urn:sigiss_ws", ResponseNamespace:="urn:sigiss_ws")>  _
         Public Function GerarNota(ByVal DescricaoRps As tcDescricaoRps, <System.Runtime.InteropServices.OutAttribute()> ByRef DescricaoErros() As tcEstruturaDescricaoErros) As <System.Xml.Serialization.SoapElementAttribute("RetornoNota")> tcRetornoNota
             Dim results() As Object = Me.Invoke("GerarNota", New Object() {DescricaoRps})
             DescricaoErros = CType(results(1),tcEstruturaDescricaoErros())
             Return CType(results(0),tcRetornoNota)
         End Function
-        
-        '''<remarks/>
-        Public Overloads Sub GerarNotaAsync(ByVal DescricaoRps As tcDescricaoRps)
-            Me.GerarNotaAsync(DescricaoRps, Nothing)
-        End Sub
-        
-        '''<remarks/>
-        Public Overloads Sub GerarNotaAsync(ByVal DescricaoRps As tcDescricaoRps, ByVal userState As Object)
-            If (Me.GerarNotaOperationCompleted Is Nothing) Then
-                Me.GerarNotaOperationCompleted = AddressOf Me.OnGerarNotaOperationCompleted
-            End If
-            Me.InvokeAsync("GerarNota", New Object() {DescricaoRps}, Me.GerarNotaOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnGerarNotaOperationCompleted(ByVal arg As Object)
-            If (Not (Me.GerarNotaCompletedEvent) Is Nothing) Then
-                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-                RaiseEvent GerarNotaCompleted(Me, New GerarNotaCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-            End If
-        End Sub
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:sigiss_ws#ConsultarNotaPrestador", RequestNamespace:="urn:sigiss_ws", ResponseNamespace:="urn:sigiss_ws")>  _
@@ -110,57 +75,12 @@ Namespace br.com.sigiss.itapira
         End Function
         
         '''<remarks/>
-        Public Overloads Sub ConsultarNotaPrestadorAsync(ByVal DadosPrestador As tcDadosPrestador, ByVal Nota As Integer)
-            Me.ConsultarNotaPrestadorAsync(DadosPrestador, Nota, Nothing)
-        End Sub
-        
-        '''<remarks/>
-        Public Overloads Sub ConsultarNotaPrestadorAsync(ByVal DadosPrestador As tcDadosPrestador, ByVal Nota As Integer, ByVal userState As Object)
-            If (Me.ConsultarNotaPrestadorOperationCompleted Is Nothing) Then
-                Me.ConsultarNotaPrestadorOperationCompleted = AddressOf Me.OnConsultarNotaPrestadorOperationCompleted
-            End If
-            Me.InvokeAsync("ConsultarNotaPrestador", New Object() {DadosPrestador, Nota}, Me.ConsultarNotaPrestadorOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnConsultarNotaPrestadorOperationCompleted(ByVal arg As Object)
-            If (Not (Me.ConsultarNotaPrestadorCompletedEvent) Is Nothing) Then
-                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-                RaiseEvent ConsultarNotaPrestadorCompleted(Me, New ConsultarNotaPrestadorCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-            End If
-        End Sub
-        
-        '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:sigiss_ws#CancelarNota", RequestNamespace:="urn:sigiss_ws", ResponseNamespace:="urn:sigiss_ws")>  _
         Public Function CancelarNota(ByVal DadosCancelaNota As tcDadosCancelaNota, <System.Runtime.InteropServices.OutAttribute()> ByRef DescricaoErros() As tcEstruturaDescricaoErros) As <System.Xml.Serialization.SoapElementAttribute("RetornoNota")> tcRetornoNota
             Dim results() As Object = Me.Invoke("CancelarNota", New Object() {DadosCancelaNota})
             DescricaoErros = CType(results(1),tcEstruturaDescricaoErros())
             Return CType(results(0),tcRetornoNota)
         End Function
-        
-        '''<remarks/>
-        Public Overloads Sub CancelarNotaAsync(ByVal DadosCancelaNota As tcDadosCancelaNota)
-            Me.CancelarNotaAsync(DadosCancelaNota, Nothing)
-        End Sub
-        
-        '''<remarks/>
-        Public Overloads Sub CancelarNotaAsync(ByVal DadosCancelaNota As tcDadosCancelaNota, ByVal userState As Object)
-            If (Me.CancelarNotaOperationCompleted Is Nothing) Then
-                Me.CancelarNotaOperationCompleted = AddressOf Me.OnCancelarNotaOperationCompleted
-            End If
-            Me.InvokeAsync("CancelarNota", New Object() {DadosCancelaNota}, Me.CancelarNotaOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnCancelarNotaOperationCompleted(ByVal arg As Object)
-            If (Not (Me.CancelarNotaCompletedEvent) Is Nothing) Then
-                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-                RaiseEvent CancelarNotaCompleted(Me, New CancelarNotaCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-            End If
-        End Sub
-        
-        '''<remarks/>
-        Public Shadows Sub CancelAsync(ByVal userState As Object)
-            MyBase.CancelAsync(userState)
-        End Sub
         
         Private Function IsLocalFileSystemWebService(ByVal url As String) As Boolean
             If ((url Is Nothing)  _
