@@ -78,6 +78,9 @@ Public Class CertificateSelector
             Dim stp = New StorePermission(StorePermissionFlags.AllFlags)
             Dim store As X509Store = New X509Store(StoreName.My, StoreLocation.CurrentUser)
 
+            ' Cleared before searching, as in BySerialNumber.
+            Cert = Nothing
+
             store.Open(OpenFlags.MaxAllowed)
 
             ' Both sides are padded to 16 digits with zeros so values with or without leading

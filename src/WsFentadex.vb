@@ -15,7 +15,7 @@ Public Class WsFentadex
 
         isHomologacao = True
         Me.oCertificateSelector = oCertificateSelector
-        xmlMsgCabecalho = "<cabecalho xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns=""http://www.abrasf.org.br/nfse.xsd\"" versao=""2.01""><versaoDados>2.01</versaoDados></cabecalho>"
+        xmlMsgCabecalho = "<cabecalho xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""2.01""><versaoDados>2.01</versaoDados></cabecalho>"
 
     End Sub
 

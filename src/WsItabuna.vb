@@ -67,6 +67,7 @@ Public Class WsItabuna
     Overrides Function ConsultaNfse(xmlIn As String) As Boolean
         Try
             SetupWS(methods)
+            Me.xmlOut = methods.ConsultarNfseServicoPrestado(Me.xmlMsgCabecalho, xmlIn)
             Return True
         Catch ex As Exception
             Me.msgError = ex.Message
@@ -88,6 +89,7 @@ Public Class WsItabuna
     Overrides Function ConsultaSituacaoLoteRPS(xmlIn As String) As Boolean
         Try
             SetupWS(methods)
+            Me.xmlOut = methods.ConsultarLoteRps(Me.xmlMsgCabecalho, xmlIn)
             Return True
         Catch ex As Exception
             Me.msgError = ex.Message

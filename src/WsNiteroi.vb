@@ -57,6 +57,7 @@ Public Class WsNiteroi
     Public Overrides Function ConsultaNfse(ByVal xmlIn As String) As Boolean
         Try
             SetupWS(methodsProducao)
+            xmlOut = methodsProducao.ConsultarNfseServicoPrestado(xmlMsgCabecalho, xmlIn)
             ConsultaNfse = True
         Catch ex As Exception
             msgError = ex.Message

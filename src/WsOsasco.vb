@@ -65,7 +65,7 @@ Public Class WsOsasco
             objCancelamentoNotaFiscalRequest.Homologacao = isHomologacao
 
             Dim objCancelamentoNotaFiscalResponse As New br.com.nfeosasco.www.CancelamentoNotaFiscalResponse()
-            Dim objNotaFiscalEletronicaServico As New br.com.nfeosasco.www.NotaFiscalEletronicaServico()
+            Dim objNotaFiscalEletronicaServico As br.com.nfeosasco.www.NotaFiscalEletronicaServico = methods
 
             objCancelamentoNotaFiscalResponse = objNotaFiscalEletronicaServico.Cancelar(objCancelamentoNotaFiscalRequest)
 
@@ -305,7 +305,7 @@ Public Class WsOsasco
             End If
 
             Dim objEmissaoNotaFiscalResponse As New br.com.nfeosasco.www.EmissaoNotaFiscalResponse()
-            Dim objNotaFiscalEletronicaServico As New br.com.nfeosasco.www.NotaFiscalEletronicaServico()
+            Dim objNotaFiscalEletronicaServico As br.com.nfeosasco.www.NotaFiscalEletronicaServico = methods
 
             objEmissaoNotaFiscalResponse = objNotaFiscalEletronicaServico.Emitir(objEmissaoNotaFiscalRequest)
 

@@ -102,6 +102,7 @@ Public Class WSSINOP
 
             Dim objIdtTomador As New br.com.fisslex.sinop.NfseConsulta.tcIdentificacaoTomador
             Dim eleTomador As System.Xml.XmlElement = eleRoot("Tomador")
+            objIdtTomador.CpfCnpj = New br.com.fisslex.sinop.NfseConsulta.tcCpfCnpj
 
             Dim str As String = eleTomador("CpfCnpj").InnerText
             If str.Length = 14 Then
@@ -109,7 +110,9 @@ Public Class WSSINOP
             Else
                 objIdtTomador.CpfCnpj.Cpf = str
             End If
+            objModel.Tomador = objIdtTomador
 
+            objModel.PeriodoEmissao = New br.com.fisslex.sinop.NfseConsulta.ABRASFConsultarNfseEnvioPeriodoEmissao
             objModel.PeriodoEmissao.DataInicial = eleRoot("adt_dataini").InnerText
             objModel.PeriodoEmissao.DataFinal = eleRoot("adt_datafim").InnerText
             xmlOut = _methodsConsultar.Execute(objModel, ListaMensagemRetorno)

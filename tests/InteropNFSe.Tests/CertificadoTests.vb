@@ -21,6 +21,14 @@ Public Class CertificadoTests
     End Sub
 
     <Fact>
+    Public Sub ByDocument_SemCertificadoDoDocumento_NaoDeixaOEscolhidoAntes()
+        Dim cs As New CertificateSelector()
+        cs.BySerialNumber(Serial)
+        Assert.False(cs.ByDocument("99999999000199"))
+        Assert.Null(cs.GetCertificate())
+    End Sub
+
+    <Fact>
     Public Sub Sign_VerifyEExtract_DevolvemOTexto()
         Dim cs As New CertificateSelector()
         cs.BySerialNumber(Serial)

@@ -46,6 +46,14 @@ Public Class WsTests
     End Sub
 
     <Theory>
+    <InlineData("ITABUNA", "<ConsultarNfseServicoPrestadoEnvio><Id>{id}</Id></ConsultarNfseServicoPrestadoEnvio>")>
+    <InlineData("NITEROI", "<ConsultarNfseServicoPrestadoEnvio><Id>{id}</Id></ConsultarNfseServicoPrestadoEnvio>")>
+    <InlineData("SINOP", "<ConsultarNfseEnvio><Prestador><Cnpj>12345678000195</Cnpj><InscricaoMunicipal>123</InscricaoMunicipal></Prestador><NumeroNfse>7</NumeroNfse><Tomador><CpfCnpj>{id}</CpfCnpj></Tomador><adt_dataini>2026-01-01</adt_dataini><adt_datafim>2026-01-31</adt_datafim></ConsultarNfseEnvio>")>
+    Public Sub ConsultaNfse_DevolveARespostaDoServico(ByVal codigo As String, ByVal xml As String)
+        Chamar(codigo, True, "ConsultaNfse", xml)
+    End Sub
+
+    <Theory>
     <InlineData("TERESINA")> <InlineData("MSCAMPOGRANDE")>
     Public Sub SemEnderecoDeHomologacao_EnviaEmProducao(ByVal codigo As String)
         Chamar(codigo, False, "EnviarLoteRPS", Lote)
