@@ -5,7 +5,4 @@
 ''' </summary>
 Public Class ListaRPS
 
-    Public Sub New()
-    End Sub
-
 End Class

@@ -15,28 +15,23 @@ Public Class WsRibeiraoDasNeves
     ''' Configures only the proxy that matches isHomologacao and sets the inherited url field. The
     ''' URLs are the two web references' own.
     ''' </summary>
-    Private Sub SetupWS(ByVal ws As WsProducaoMG_RibeiraoDasNeves.NfseWebService, ByVal wsHomologacao As WsHomologacaoMG_RibeiraoDasNeves.NfseWebService)
+    Private Sub SetupWS()
+        Dim ws As System.Web.Services.Protocols.SoapHttpClientProtocol
         If Me.isHomologacao Then
             url = "http://webservice.ereceita.net.br/ws/ribeiraodasneves/wsHomologacao.php"
-            ' Clear before Add so that the reused proxy keeps a single certificate.
-            wsHomologacao.ClientCertificates.Clear()
-            wsHomologacao.ClientCertificates.Add(oCertificateSelector.GetCertificate())
-            wsHomologacao.PreAuthenticate = True
-            wsHomologacao.Url = url
-            wsHomologacao.Proxy = System.Net.WebProxy.GetDefaultProxy()
-            If (proxyUser.Length > 0) Then
-                wsHomologacao.Proxy.Credentials = New System.Net.NetworkCredential(proxyUser, proxyPassword)
-            End If
+            ws = methodsHomologacao
         Else
             url = "http://webservice.ereceita.net.br/ws/ribeiraodasneves/wsProducao.php"
-            ws.ClientCertificates.Clear()
-            ws.ClientCertificates.Add(oCertificateSelector.GetCertificate())
-            ws.PreAuthenticate = True
-            ws.Url = url
-            ws.Proxy = System.Net.WebProxy.GetDefaultProxy()
-            If (proxyUser.Length > 0) Then
-                ws.Proxy.Credentials = New System.Net.NetworkCredential(proxyUser, proxyPassword)
-            End If
+            ws = methods
+        End If
+        ' Clear before Add so that the reused proxy keeps a single certificate.
+        ws.ClientCertificates.Clear()
+        ws.ClientCertificates.Add(oCertificateSelector.GetCertificate())
+        ws.PreAuthenticate = True
+        ws.Url = url
+        ws.Proxy = System.Net.WebProxy.GetDefaultProxy()
+        If (proxyUser.Length > 0) Then
+            ws.Proxy.Credentials = New System.Net.NetworkCredential(proxyUser, proxyPassword)
         End If
     End Sub
 
@@ -51,7 +46,7 @@ Public Class WsRibeiraoDasNeves
 
     Public Overrides Function EnviarLoteRPS(ByVal xmlIn As String) As Boolean
         Try
-            SetupWS(methods, methodsHomologacao)
+            SetupWS()
             If isHomologacao Then
                 xmlOut = methodsHomologacao.RecepcionarLoteRps(cabecalho, xmlIn)
             Else
@@ -66,7 +61,7 @@ Public Class WsRibeiraoDasNeves
 
     Public Overrides Function EnviarLoteRPSSincrono(ByVal xmlIn As String) As Boolean
         Try
-            SetupWS(methods, methodsHomologacao)
+            SetupWS()
             If isHomologacao Then
                 xmlOut = methodsHomologacao.RecepcionarLoteRpsSincrono(cabecalho, xmlIn)
             Else
@@ -81,7 +76,7 @@ Public Class WsRibeiraoDasNeves
 
     Public Overrides Function ConsultaLoteRPS(ByVal xmlIn As String) As Boolean
         Try
-            SetupWS(methods, methodsHomologacao)
+            SetupWS()
             If isHomologacao Then
                 xmlOut = methodsHomologacao.ConsultarLoteRps(cabecalho, xmlIn)
             Else
@@ -96,7 +91,7 @@ Public Class WsRibeiraoDasNeves
 
     Public Overrides Function ConsultaNfse(ByVal xmlIn As String) As Boolean
         Try
-            SetupWS(methods, methodsHomologacao)
+            SetupWS()
             ' Invoices are queried through this service's range operation, so xmlIn must follow
             ' that request's layout.
             If isHomologacao Then
@@ -113,7 +108,7 @@ Public Class WsRibeiraoDasNeves
 
     Public Overrides Function ConsultaNfseRPS(ByVal xmlIn As String) As Boolean
         Try
-            SetupWS(methods, methodsHomologacao)
+            SetupWS()
             If isHomologacao Then
                 xmlOut = methodsHomologacao.ConsultarNfsePorRps(cabecalho, xmlIn)
             Else
@@ -134,7 +129,7 @@ Public Class WsRibeiraoDasNeves
 
     Public Overrides Function Cancelar(ByVal xmlIn As String) As Boolean
         Try
-            SetupWS(methods, methodsHomologacao)
+            SetupWS()
             If isHomologacao Then
                 xmlOut = methodsHomologacao.CancelarNfse(cabecalho, xmlIn)
             Else

@@ -10,9 +10,6 @@ Public Class XmlUtil
     ''' </summary>
     Public sTagAtual As String = ""
 
-    Public Sub New()
-    End Sub
-
     ''' <summary>
     ''' Returns the text of the first a_Tag element inside the first a_ParentTag element of
     ''' a_Xml, at any depth. Names are compared without prefix or namespace, and with case. A

@@ -154,11 +154,6 @@ Namespace WsBA_Jacobina
         End Sub
     End Class
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
-    Public Interface InfseChannel
-        Inherits WsBA_Jacobina.Infse, System.ServiceModel.IClientChannel
-    End Interface
-    
     ''' <summary>
     ''' Callers reach the string forms of the operations by name; the request/response forms are
     ''' the contract's own and go through the channel.
