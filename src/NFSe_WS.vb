@@ -60,6 +60,13 @@ Public Class WSSaatri
         ' methods is declared As Object, so the operations below are resolved by name at run time.
         ' Each generated client must expose the same operation names. A missing name fails only at
         ' run time, and the caller's Catch turns it into msgError.
+        If methods IsNot Nothing Then
+            Try
+                methods.Close()
+            Catch
+                methods.Abort()
+            End Try
+        End If
         Select Case cidade
             Case "BAJACOBINA" : methods = New WsBA_Jacobina.InfseClient(binding, endpoint)
                 methods.ClientCredentials.UserName.UserName = UserName
