@@ -239,9 +239,10 @@ Public Class UCNFSe
                     Me.oWs = New WsESVitoria(Me.CertificateSelector)
             End Select
         Catch ex As Exception
-            ' A constructor failure is only logged, and oWs keeps its previous value.
+            ' A constructor failure is logged and passed on to the caller, and oWs keeps its previous value.
             Debug.Print("WS is null?=" & IsNothing(oWs))
             Debug.Print("Error=" & Err.Description)
+            Throw
         End Try
 
         ' Proxy credentials are copied only here, onto whichever WS is current. Call Proxy
