@@ -115,7 +115,7 @@ Public MustInherit Class WS
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
         Else
             LastSecurityProtocolType = ServicePointManager.SecurityProtocol
-            ServicePointManager.SecurityProtocol = SecurityProtocolType.Ssl3
+            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12
         End If
     End Sub
 
@@ -128,7 +128,7 @@ Public MustInherit Class WS
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
             Else
                 LastSecurityProtocolType = ServicePointManager.SecurityProtocol
-                ServicePointManager.SecurityProtocol = SecurityProtocolType.Ssl3
+                ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12
             End If
 
             If Not String.IsNullOrEmpty(a_url) AndAlso Not String.IsNullOrEmpty(a_metodo) Then
