@@ -112,9 +112,9 @@ Public Class WSIlheus
             SetupWS(methods)
             Dim truco As New br.com.el.nfse00.nfseRpsResposta
             truco = methods.CancelarNfseEnvio(xmlMsgCabecalho, xmlIn)
-            ' A cancel succeeds when the first message contains "EL74" or is empty. mensagens(0)
+            ' A cancel succeeds when the first message is empty or contains "EL74". mensagens(0)
             ' is read before the Nothing check, so a missing list ends in the Catch.
-            If truco.mensagens(0).Contains("EL74") OrElse String.IsNullOrEmpty(truco.mensagens(0)) Then
+            If String.IsNullOrEmpty(truco.mensagens(0)) OrElse truco.mensagens(0).Contains("EL74") Then
                 xmlOut = truco.mensagens(0)
                 Return True
             ElseIf Not IsNothing(truco.mensagens) Then
@@ -138,9 +138,11 @@ Public Class WSIlheus
         Try
             SetupWS(methods)
 
-            ' Fills the sAutenticador field through ByRef. Its Boolean result is not checked, and
-            ' the send uses whatever value the field then holds.
-            AutenticarContribuinte(sContribCNPJ, sContribPWD, sAutenticador)
+            ' Fills the sAutenticador field through ByRef. When authentication fails, its error
+            ' message is kept and nothing is sent.
+            If Not AutenticarContribuinte(sContribCNPJ, sContribPWD, sAutenticador) Then
+                Return False
+            End If
             Dim result As br.com.el.nfse00.loteRpsResposta = methods.EnviarLoteRpsEnvio(sContribCNPJ, sAutenticador, xmlIn)
             Dim xmlDoc As New XmlDocument()
             ' Rebuilds the reply as <retorno> with numeroProtocolo, numeroLote, dataRecebimento
