@@ -23,6 +23,7 @@ Public Class WsCampoGrande
             url = "http://issdigital.pmcg.ms.gov.br/WsNFe2/LoteRps.jws" ' **PRODUÇÃO
         End If
 
+        service.ClientCertificates.Clear()
         If isAssinado Then
             service.ClientCertificates.Add(oCertificateSelector.GetCertificate)
         End If
