@@ -104,10 +104,10 @@ Public Class WsIPM
             requestStream.Write(formitembytes, 0, formitembytes.Length)
         Next key
         requestStream.Write(boundarybytes, 0, boundarybytes.Length)
-        Dim headerTemplate As String = "Content-Disposition: form-data; name=""{0}""; filename=""{1}""" & vbCr & vbLf + " Content-Type: application/octet-stream" & vbCr & vbLf & vbCr & vbLf
+        Dim headerTemplate As String = "Content-Disposition: form-data; name=""{0}""; filename=""{1}""" & vbCr & vbLf + "Content-Type: application/octet-stream" & vbCr & vbLf & vbCr & vbLf
         For i As Integer = 0 To files.Length - 1
             ' Every file part uses the field name "f1".
-            Dim header As String = String.Format(headerTemplate, "f1", files(i))
+            Dim header As String = String.Format(headerTemplate, "f1", "arquivo" & i.ToString() & ".xml")
             Dim headerbytes As Byte() = System.Text.Encoding.UTF8.GetBytes(header)
             requestStream.Write(headerbytes, 0, headerbytes.Length)
             Dim reader As Byte() = System.Text.Encoding.UTF8.GetBytes(files(i))
@@ -116,22 +116,28 @@ Public Class WsIPM
         Next i
         ' ContentLength must be set before GetRequestStream is called.
         httpWebRequest2.ContentLength = requestStream.Length
-        Dim requestStream2 As Stream = httpWebRequest2.GetRequestStream()
-        requestStream.Position = 0
-        ' A VB array is declared by its upper index, so Length - 1 gives exactly Length bytes. For
-        ' example, 100 bytes give temp(99).
-        Dim temp(CInt((requestStream.Length - 1))) As Byte
-        requestStream.Read(temp, 0, temp.Length)
-        requestStream.Close()
-        requestStream2.Write(temp, 0, temp.Length)
-        requestStream2.Close()
+        Using requestStream2 As Stream = httpWebRequest2.GetRequestStream()
+            requestStream.Position = 0
+            ' A VB array is declared by its upper index, so Length - 1 gives exactly Length bytes. For
+            ' example, 100 bytes give temp(99).
+            Dim temp(CInt((requestStream.Length - 1))) As Byte
+            requestStream.Read(temp, 0, temp.Length)
+            requestStream.Close()
+            requestStream2.Write(temp, 0, temp.Length)
+            requestStream2.Close()
+        End Using
         Dim response As System.Net.WebResponse = httpWebRequest2.GetResponse
-        Dim stream2 As Stream = response.GetResponseStream()
-        ' The reply is decoded with the system default code page, not the charset from the
-        ' response headers.
-        Dim reader2 As New StreamReader(stream2, System.Text.Encoding.Default)
-        Dim result As String = reader2.ReadToEnd
-        response.Close()
+        Dim result As String
+        Try
+            Dim stream2 As Stream = response.GetResponseStream()
+            ' The reply is decoded with the system default code page, not the charset from the
+            ' response headers.
+            Using reader2 As New StreamReader(stream2, System.Text.Encoding.Default)
+                result = reader2.ReadToEnd
+            End Using
+        Finally
+            response.Close()
+        End Try
         httpWebRequest2 = Nothing
         response = Nothing
         Return result
