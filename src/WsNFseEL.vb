@@ -71,7 +71,7 @@ Public Class WsNFseEL
             Dim t As Type = methodsObj.GetType
             retorno = t.InvokeMember(metodo, BindingFlags.InvokeMethod, Nothing, methodsObj, New Object() {xmlIn, ""})
 
-            xmlOut = retorno.mensagens(0)
+            xmlOut = XmlRetornoConsultarLoteRps(retorno)
             ConsultaLoteRPS = True
 
 
@@ -146,7 +146,7 @@ Public Class WsNFseEL
             Dim t As Type = methodsObj.GetType
             retorno = t.InvokeMember(metodo, BindingFlags.InvokeMethod, Nothing, methodsObj, New Object() {sContribCNPJ, sNumeroNFSe})
 
-            If retorno.mensagens(0).Contains("EL74") OrElse String.IsNullOrEmpty(retorno.mensagens(0)) Then
+            If Not IsNothing(retorno.mensagens) AndAlso retorno.mensagens.Length > 0 AndAlso (String.IsNullOrEmpty(retorno.mensagens(0)) OrElse retorno.mensagens(0).Contains("EL74")) Then
                 xmlOut = retorno.mensagens(0)
                 CancelarEL = True
                 Exit Function
@@ -309,42 +309,44 @@ Public Class WsNFseEL
             End If
         Else
             If Not IsNothing(aConsultaLoteRps.notasFiscais) Then
+                For Each nota In aConsultaLoteRps.notasFiscais
 
-                If Not IsNothing(aConsultaLoteRps.notasFiscais(0).rpsNumero) Then
-                    Dim EleNumeroRPS As XmlElement = doc.CreateElement("NumeroRps")
-                    EleNumeroRPS.InnerText = aConsultaLoteRps.notasFiscais(0).rpsNumero.ToString
-                    ElementoMensagemRetorno.AppendChild(EleNumeroRPS)
-                End If
+                    If Not IsNothing(nota.rpsNumero) Then
+                        Dim EleNumeroRPS As XmlElement = doc.CreateElement("NumeroRps")
+                        EleNumeroRPS.InnerText = nota.rpsNumero.ToString
+                        ElementoMensagemRetorno.AppendChild(EleNumeroRPS)
+                    End If
 
-                If Not IsNothing(aConsultaLoteRps.notasFiscais(0).idNfseCancelada) Then
-                    Dim EleCancelada As XmlElement = doc.CreateElement("NFSeCancelada")
-                    EleCancelada.InnerText = aConsultaLoteRps.notasFiscais(0).idNfseCancelada.ToString
-                    ElementoMensagemRetorno.AppendChild(EleCancelada)
-                End If
+                    If Not IsNothing(nota.idNfseCancelada) Then
+                        Dim EleCancelada As XmlElement = doc.CreateElement("NFSeCancelada")
+                        EleCancelada.InnerText = nota.idNfseCancelada.ToString
+                        ElementoMensagemRetorno.AppendChild(EleCancelada)
+                    End If
 
-                If Not IsNothing(aConsultaLoteRps.notasFiscais(0).numero) Then
-                    Dim EleNumeroNFSe As XmlElement = doc.CreateElement("NumeroNFse")
-                    EleNumeroNFSe.InnerText = aConsultaLoteRps.notasFiscais(0).numero.ToString
-                    ElementoMensagemRetorno.AppendChild(EleNumeroNFSe)
-                End If
+                    If Not IsNothing(nota.numero) Then
+                        Dim EleNumeroNFSe As XmlElement = doc.CreateElement("NumeroNFse")
+                        EleNumeroNFSe.InnerText = nota.numero.ToString
+                        ElementoMensagemRetorno.AppendChild(EleNumeroNFSe)
+                    End If
 
-                If Not IsNothing(aConsultaLoteRps.notasFiscais(0).idNota) Then
-                    Dim EleIdNota As XmlElement = doc.CreateElement("CodigoVerificacao")
-                    EleIdNota.InnerText = aConsultaLoteRps.notasFiscais(0).idNota.ToString
-                    ElementoMensagemRetorno.AppendChild(EleIdNota)
-                End If
+                    If Not IsNothing(nota.idNota) Then
+                        Dim EleIdNota As XmlElement = doc.CreateElement("CodigoVerificacao")
+                        EleIdNota.InnerText = nota.idNota.ToString
+                        ElementoMensagemRetorno.AppendChild(EleIdNota)
+                    End If
 
-                If Not IsNothing(aConsultaLoteRps.notasFiscais(0).dataProcessamento) Then
-                    Dim EleDataProcessamento As XmlElement = doc.CreateElement("DataEmissaoRPS")
-                    EleDataProcessamento.InnerText = aConsultaLoteRps.notasFiscais(0).dataProcessamento.ToString
-                    ElementoMensagemRetorno.AppendChild(EleDataProcessamento)
-                End If
+                    If Not IsNothing(nota.dataProcessamento) Then
+                        Dim EleDataProcessamento As XmlElement = doc.CreateElement("DataEmissaoRPS")
+                        EleDataProcessamento.InnerText = nota.dataProcessamento.ToString
+                        ElementoMensagemRetorno.AppendChild(EleDataProcessamento)
+                    End If
 
-                If Not IsNothing(aConsultaLoteRps.notasFiscais(0).situacao) Then
-                    Dim situacao As XmlElement = doc.CreateElement("situacao")
-                    situacao.InnerText = aConsultaLoteRps.notasFiscais(0).situacao.ToString
-                    ElementoMensagemRetorno.AppendChild(situacao)
-                End If
+                    If Not IsNothing(nota.situacao) Then
+                        Dim situacao As XmlElement = doc.CreateElement("situacao")
+                        situacao.InnerText = nota.situacao.ToString
+                        ElementoMensagemRetorno.AppendChild(situacao)
+                    End If
+                Next
             End If
         End If
         XmlRetornoConsultarLoteRps = Lista.OuterXml
