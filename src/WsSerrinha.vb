@@ -90,7 +90,9 @@ Public Class WsSerrinha
         Try
 
             SetupWS(methods)
-            AutenticarContribuinte(sContribCNPJ, sContribPWD, sAutenticador)
+            If Not AutenticarContribuinte(sContribCNPJ, sContribPWD, sAutenticador) Then
+                Return False
+            End If
             Dim RET As br.gov.ba.serrinha.www.loteRpsResposta = methods.EnviarLoteRpsEnvio(sContribCNPJ, sAutenticador, xmlIn)
             Dim MyXmlDocument As System.Xml.XmlDocument = New XmlDocument()
             Dim XmlElementRoot As System.Xml.XmlElement = MyXmlDocument.CreateElement("retorno")
@@ -162,7 +164,9 @@ Public Class WsSerrinha
             Dim xmlElementRoot As XmlElement = myXmlDocument.CreateElement(nomeElement)
 
             Dim xmlElement As XmlElement = myXmlDocument.CreateElement("nota")
-            xmlElement.InnerText = Serializar(ret.nfeRpsNotaFiscal, ret.nfeRpsNotaFiscal.GetType)
+            If Not IsNothing(ret.nfeRpsNotaFiscal) Then
+                xmlElement.InnerText = Serializar(ret.nfeRpsNotaFiscal, ret.nfeRpsNotaFiscal.GetType)
+            End If
             xmlElementRoot.AppendChild(xmlElement)
             Dim xmlElementGroupListaMsg As XmlElement = myXmlDocument.CreateElement("MensagemRetorno")
             xmlElementRoot.AppendChild(xmlElementGroupListaMsg)
