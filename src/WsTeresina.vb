@@ -21,8 +21,9 @@ Public Class WsTeresina
         Else
             url = "http://www.issdigitalthe.com.br/WsNFe2/LoteRps.jws"
         End If
-        ' Nothing is cleared here, so certificates added by earlier signed calls stay attached
-        ' on the shared proxy even when isAssinado is False.
+        ' The proxy is shared, so the list is cleared on every call: an unsigned call sends no
+        ' certificate.
+        ws.ClientCertificates.Clear()
         If isAssinado Then
             ws.ClientCertificates.Add(oCertificateSelector.GetCertificate)
         End If
