@@ -17,6 +17,22 @@ Public Class WsWebiss
     ''' </summary>
     Private Sub DefObj(a_Cidade As String, a_metodo As String)
         UrlCidade = ""
+
+        ' The header declares the ABRASF data version. It is 2.02 in test mode and for BASAJ in
+        ' live mode, and 1.00 for the other live cities. It is chosen on each call, so it follows
+        ' the mode in force at that time.
+        If isHomologacao Then
+            xmlMsgCabecalho = "<?xml version=""1.0"" encoding=""UTF-8"" ?><cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""2.02""><versaoDados>2.02</versaoDados></cabecalho>"
+        Else
+
+            If a_Cidade = "BASAJ" Then
+                xmlMsgCabecalho = "<?xml version=""1.0"" encoding=""UTF-8"" ?><cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""2.02""><versaoDados>2.02</versaoDados></cabecalho>"
+            Else
+
+                xmlMsgCabecalho = "<?xml version=""1.0"" encoding=""UTF-8"" ?><cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""1.00""><versaoDados>1.00</versaoDados></cabecalho>"
+            End If
+        End If
+
         If isHomologacao = True Then
             Select Case a_Cidade
                 Case "ITABUNA"
@@ -138,21 +154,6 @@ Public Class WsWebiss
         isHomologacao = True
 
         NomeCidade = a_cidade
-
-        ' The header declares the ABRASF data version. It is 2.02 in test mode and for BASAJ in
-        ' live mode, and 1.00 for the other live cities. The same header goes with every
-        ' operation.
-        If isHomologacao Then
-            xmlMsgCabecalho = "<?xml version=""1.0"" encoding=""UTF-8"" ?><cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""2.02""><versaoDados>2.02</versaoDados></cabecalho>"
-        Else
-
-            If a_cidade = "BASAJ" Then
-                xmlMsgCabecalho = "<?xml version=""1.0"" encoding=""UTF-8"" ?><cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""2.02""><versaoDados>2.02</versaoDados></cabecalho>"
-            Else
-
-                xmlMsgCabecalho = "<?xml version=""1.0"" encoding=""UTF-8"" ?><cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""1.00""><versaoDados>1.00</versaoDados></cabecalho>"
-            End If
-        End If
     End Sub
 
 

@@ -45,6 +45,20 @@ Public Class WsTests
         Chamar(codigo, True, "EnviarLoteRPS", Lote)
     End Sub
 
+    ''' <summary>
+    ''' Live cities other than BASAJ take the 1.00 header, also when production is chosen after
+    ''' SetCidade, as a host does.
+    ''' </summary>
+    <Fact>
+    Public Sub Webiss_EmProducaoEnviaOCabecalhoDaCidade()
+        Using uc As New UCNFSe()
+            Dim ws = Criar("MGBARBACENA", uc)
+            ws.isHomologacao = False
+            Assert.True(ws.EnviarLoteRPS(Lote), ws.msgError)
+            Assert.Contains("<versaoDados>1.00</versaoDados>", ws.xmlOut)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("ITABUNA", "<ConsultarNfseServicoPrestadoEnvio><Id>{id}</Id></ConsultarNfseServicoPrestadoEnvio>")>
     <InlineData("NITEROI", "<ConsultarNfseServicoPrestadoEnvio><Id>{id}</Id></ConsultarNfseServicoPrestadoEnvio>")>
