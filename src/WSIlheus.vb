@@ -226,8 +226,10 @@ Public Class WSIlheus
             Dim ElLayMensagemRetorno As XmlElement = xmlDoc.CreateElement("ListaMensagemRetorno")
             Dim ElLayNumeroProtocolo As XmlElement = xmlDoc.CreateElement("nota")
             ' The note is serialized to XML and stored as text, so its markup appears escaped
-            ' inside <nota>. A Nothing note throws at GetType and ends in the Catch.
-            ElLayNumeroProtocolo.InnerText = Serializar(result.nfeRpsNotaFiscal, result.nfeRpsNotaFiscal.GetType)
+            ' inside <nota>. Without a note, <nota> stays empty and the messages still come back.
+            If Not IsNothing(result.nfeRpsNotaFiscal) Then
+                ElLayNumeroProtocolo.InnerText = Serializar(result.nfeRpsNotaFiscal, result.nfeRpsNotaFiscal.GetType)
+            End If
             ElLayMensagemRetorno.AppendChild(ElLayNumeroProtocolo)
 
             Dim ElLayMensagem As XmlElement = xmlDoc.CreateElement("MensagemRetorno")
