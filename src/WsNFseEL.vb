@@ -76,7 +76,7 @@ Public Class WsNFseEL
 
 
         Catch ex As Exception
-            msgError = ex.Message
+            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
             ConsultaLoteRPS = False
         End Try
     End Function
@@ -118,7 +118,7 @@ Public Class WsNFseEL
             xmlOut = XmlRetornoConsultarLoteRps(retorno)
             Return True
         Catch ex As Exception
-            msgError = ex.Message
+            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
             Return False
         End Try
 
@@ -163,7 +163,7 @@ Public Class WsNFseEL
                 CancelarEL = False
             End If
         Catch ex As Exception
-            msgError = ex.Message
+            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
             CancelarEL = False
         End Try
 
@@ -184,7 +184,7 @@ Public Class WsNFseEL
             ConsultaSituacaoLoteRpsEl = True
 
         Catch ex As Exception
-            msgError = ex.Message
+            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
             ConsultaSituacaoLoteRpsEl = False
         End Try
     End Function
@@ -210,7 +210,7 @@ Public Class WsNFseEL
             xmlOut = XmlRetornoEnviarLoteRpsEl(retorno)
             EnviarLoteRpsEl = oKEy
         Catch ex As Exception
-            msgError = ex.Message & "Url: " & UrlCidade
+            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & "Url: " & UrlCidade
             EnviarLoteRpsEl = False
         End Try
     End Function
@@ -251,7 +251,7 @@ Public Class WsNFseEL
             xmlOut = Serializar(retorno.nfeRpsNotaFiscal, retorno.nfeRpsNotaFiscal.GetType())
             Return True
         Catch ex As Exception
-            msgError = ex.Message
+            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
             ConsultarNfseRpsEl = False
         End Try
 
