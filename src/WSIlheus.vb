@@ -110,19 +110,19 @@ Public Class WSIlheus
     Public Overrides Function Cancelar(xmlIn As String) As Boolean
         Try
             SetupWS(methods)
-            Dim truco As New br.com.el.nfse00.nfseRpsResposta
-            truco = methods.CancelarNfseEnvio(xmlMsgCabecalho, xmlIn)
+            Dim retorno As br.com.el.nfse00.nfseRpsResposta
+            retorno = methods.CancelarNfseEnvio(xmlMsgCabecalho, xmlIn)
             ' A cancel succeeds when the first message is empty or contains "EL74". mensagens(0)
             ' is read before the Nothing check, so a missing list ends in the Catch.
-            If String.IsNullOrEmpty(truco.mensagens(0)) OrElse truco.mensagens(0).Contains("EL74") Then
-                xmlOut = truco.mensagens(0)
+            If String.IsNullOrEmpty(retorno.mensagens(0)) OrElse retorno.mensagens(0).Contains("EL74") Then
+                xmlOut = retorno.mensagens(0)
                 Return True
-            ElseIf Not IsNothing(truco.mensagens) Then
+            ElseIf Not IsNothing(retorno.mensagens) Then
                 msgError = ""
                 xmlOut = ""
                 ' Joins every message with " | " into both xmlOut and msgError. For example,
                 ' messages A and B give "A | B | ".
-                For Each mensagem As String In truco.mensagens
+                For Each mensagem As String In retorno.mensagens
                     xmlOut += mensagem & " | "
                     msgError &= mensagem & " | "
                 Next
