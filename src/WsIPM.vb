@@ -86,7 +86,7 @@ Public Class WsIPM
         ' give "ff". It must not occur inside the body.
         Dim boundary As String = "----------------------------" & DateTime.Now.Ticks.ToString("x")
         Dim httpWebRequest2 As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
-        httpWebRequest2.ContentType = Convert.ToString("multipart/form-data; boundary=") & boundary
+        httpWebRequest2.ContentType = "multipart/form-data; boundary=" & boundary
         httpWebRequest2.Method = "POST"
         httpWebRequest2.KeepAlive = True
         httpWebRequest2.Credentials = System.Net.CredentialCache.DefaultCredentials
@@ -94,8 +94,8 @@ Public Class WsIPM
         ' stream is opened.
         Dim requestStream As Stream = New MemoryStream()
         ' The delimiter is CRLF, "--", the boundary, then CRLF.
-        Dim boundarybytes As Byte() = System.Text.Encoding.ASCII.GetBytes(Convert.ToString(vbCr & vbLf & "--") & boundary & vbCr & vbLf)
-        Dim formdataTemplate As String = Convert.ToString(vbCr & vbLf & "--") & boundary & vbCr & vbLf & "Content-Disposition: form-data; name=""{0}"";" & vbCr & vbLf & vbCr & vbLf & "{1}"
+        Dim boundarybytes As Byte() = System.Text.Encoding.ASCII.GetBytes(vbCr & vbLf & "--" & boundary & vbCr & vbLf)
+        Dim formdataTemplate As String = vbCr & vbLf & "--" & boundary & vbCr & vbLf & "Content-Disposition: form-data; name=""{0}"";" & vbCr & vbLf & vbCr & vbLf & "{1}"
         Dim key As String
         ' Each field carries its own leading delimiter, so the body starts with CRLF.
         For Each key In nvc.Keys
@@ -138,14 +138,7 @@ Public Class WsIPM
         Finally
             response.Close()
         End Try
-        httpWebRequest2 = Nothing
-        response = Nothing
         Return result
-    End Function
-
-    Private Shared Function InlineAssignHelper(Of T)(ByRef target As T, value As T) As T
-        target = value
-        Return value
     End Function
 
 End Class
