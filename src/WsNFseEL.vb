@@ -133,15 +133,12 @@ Public Class WsNFseEL
 
         Try
             Dim metodo = "CancelarNfseEnvio"
-            Dim oKEy As Boolean = True
-
-            metodo = "CancelarNfseEnvio"
 
             DefObj(NomeCidade, metodo)
 
             SetupWS(methodsObj)
 
-            Dim retorno As New WS_NFSeEL.nfseRpsResposta
+            Dim retorno As WS_NFSeEL.nfseRpsResposta
 
             Dim t As Type = methodsObj.GetType
             retorno = t.InvokeMember(metodo, BindingFlags.InvokeMethod, Nothing, methodsObj, New Object() {sContribCNPJ, sNumeroNFSe})
@@ -192,7 +189,6 @@ Public Class WsNFseEL
     Public Overrides Function EnviarLoteRpsEl(ByVal sContribCNPJ As String, ByVal sContribPWD As String, ByVal xmlIn As String) As Boolean
         'Metodo que realiza envio de RPS para Emissão da NFSe
         Dim metodo As String = "EnviarLoteRpsEnvio"
-        Dim oKEy As Boolean = True
         Dim sAutenticador As String = ""
         Dim retorno As WS_NFSeEL.loteRpsResposta
         Try
@@ -208,7 +204,7 @@ Public Class WsNFseEL
                                             methodsObj, New Object() {sContribCNPJ, sAutenticador, xmlIn})
 
             xmlOut = XmlRetornoEnviarLoteRpsEl(retorno)
-            EnviarLoteRpsEl = oKEy
+            EnviarLoteRpsEl = True
         Catch ex As Exception
             msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & "Url: " & UrlCidade
             EnviarLoteRpsEl = False
@@ -392,7 +388,7 @@ Public Class WsNFseEL
         Dim xmlnfse As String = ""
 
 
-        xmlnfse = Convert.ToString("<?xml version=""1.0"" encoding=""UTF-8"" ?>") &
+        xmlnfse = "<?xml version=""1.0"" encoding=""UTF-8"" ?>" &
                  "<cabecalho xmlns=""http://www.abrasf.org.br/nfse.xsd"" versao=""1.00"">" &
                  "<versaoDados>" & pVersaoDados & "</versaoDados>" &
                  "</cabecalho>"
