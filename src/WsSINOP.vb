@@ -21,7 +21,7 @@ Public Class WSSINOP
         End If
 
         ws.ClientCertificates.Clear()
-        ws.ClientCertificates.Add(CType(oCertificateSelector.GetCertificate(), X509Certificate))
+        ws.ClientCertificates.Add(oCertificateSelector.GetCertificate())
         ws.PreAuthenticate = True
         ws.Url = url
         ws.Proxy = System.Net.WebProxy.GetDefaultProxy()

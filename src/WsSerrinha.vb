@@ -24,7 +24,7 @@ Public Class WsSerrinha
 
         ws.ClientCertificates.Clear()
         If oCertificateSelector.GetCertificate() IsNot Nothing Then
-            ws.ClientCertificates.Add(CType(oCertificateSelector.GetCertificate(), X509Certificate))
+            ws.ClientCertificates.Add(oCertificateSelector.GetCertificate())
         End If
         ws.PreAuthenticate = True
         ws.Url = url
@@ -76,7 +76,7 @@ Public Class WsSerrinha
 
         Try
             SetupWS(methods)
-            Dim RET As New br.gov.ba.serrinha.www.nfseRpsResposta 'A Prefeitura tinha modificado o XSD, erroneamente, para nfseCancelamentoResposta, mas corrigiu para ficar igual ao RET novamente.
+            Dim RET As br.gov.ba.serrinha.www.nfseRpsResposta 'A Prefeitura tinha modificado o XSD, erroneamente, para nfseCancelamentoResposta, mas corrigiu para ficar igual ao RET novamente.
             RET = methods.CancelarNfseEnvio(xmlMsgCabecalho, xmlIn)
             xmlOut = RET.mensagens(0)
             Return True
