@@ -159,6 +159,17 @@ Public MustInherit Class WS
         Return strRetorno
     End Function
 
+    ''' <summary>
+    ''' The message of an error raised by a proxy method called through reflection, which arrives
+    ''' wrapped in a TargetInvocationException; any other error gives its own message.
+    ''' </summary>
+    Protected Shared Function RetornaMensagemExcecao(ByVal ex As Exception) As String
+        If TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing Then
+            Return ex.InnerException.Message
+        End If
+        Return ex.Message
+    End Function
+
     Private Shared Function GetWebRequest(ByVal url As String, ByVal method As String) As HttpWebRequest
         Dim httpRequest As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
         httpRequest.Timeout = 300000

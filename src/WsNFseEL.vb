@@ -76,7 +76,7 @@ Public Class WsNFseEL
 
 
         Catch ex As Exception
-            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
+            msgError = RetornaMensagemExcecao(ex)
             ConsultaLoteRPS = False
         End Try
     End Function
@@ -118,7 +118,7 @@ Public Class WsNFseEL
             xmlOut = XmlRetornoConsultarLoteRps(retorno)
             Return True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
+            msgError = RetornaMensagemExcecao(ex)
             Return False
         End Try
 
@@ -160,7 +160,7 @@ Public Class WsNFseEL
                 CancelarEL = False
             End If
         Catch ex As Exception
-            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
+            msgError = RetornaMensagemExcecao(ex)
             CancelarEL = False
         End Try
 
@@ -181,7 +181,7 @@ Public Class WsNFseEL
             ConsultaSituacaoLoteRpsEl = True
 
         Catch ex As Exception
-            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
+            msgError = RetornaMensagemExcecao(ex)
             ConsultaSituacaoLoteRpsEl = False
         End Try
     End Function
@@ -206,7 +206,7 @@ Public Class WsNFseEL
             xmlOut = XmlRetornoEnviarLoteRpsEl(retorno)
             EnviarLoteRpsEl = True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & "Url: " & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & "Url: " & UrlCidade
             EnviarLoteRpsEl = False
         End Try
     End Function
@@ -247,7 +247,7 @@ Public Class WsNFseEL
             xmlOut = Serializar(retorno.nfeRpsNotaFiscal, retorno.nfeRpsNotaFiscal.GetType())
             Return True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message)
+            msgError = RetornaMensagemExcecao(ex)
             ConsultarNfseRpsEl = False
         End Try
 

@@ -89,7 +89,7 @@ Public Class WsRondonopolis : Inherits WS
 
             Return True
         Catch e As Exception
-            msgError = If(TypeOf e Is TargetInvocationException AndAlso e.InnerException IsNot Nothing, e.InnerException.Message, e.Message)
+            msgError = RetornaMensagemExcecao(e)
             Return False
         End Try
     End Function
@@ -107,7 +107,7 @@ Public Class WsRondonopolis : Inherits WS
 
             Return True
         Catch e As Exception
-            msgError = If(TypeOf e Is TargetInvocationException AndAlso e.InnerException IsNot Nothing, e.InnerException.Message, e.Message)
+            msgError = RetornaMensagemExcecao(e)
             Return False
         End Try
     End Function
@@ -125,7 +125,7 @@ Public Class WsRondonopolis : Inherits WS
 
             Return True
         Catch e As Exception
-            msgError = If(TypeOf e Is TargetInvocationException AndAlso e.InnerException IsNot Nothing, e.InnerException.Message, e.Message)
+            msgError = RetornaMensagemExcecao(e)
             Return False
         End Try
     End Function
@@ -143,7 +143,7 @@ Public Class WsRondonopolis : Inherits WS
 
             Return True
         Catch e As Exception
-            msgError = If(TypeOf e Is TargetInvocationException AndAlso e.InnerException IsNot Nothing, e.InnerException.Message, e.Message)
+            msgError = RetornaMensagemExcecao(e)
             Return False
         End Try
     End Function
@@ -161,7 +161,7 @@ Public Class WsRondonopolis : Inherits WS
 
             Return True
         Catch e As Exception
-            msgError = If(TypeOf e Is TargetInvocationException AndAlso e.InnerException IsNot Nothing, e.InnerException.Message, e.Message)
+            msgError = RetornaMensagemExcecao(e)
             Return False
         End Try
     End Function
@@ -179,7 +179,7 @@ Public Class WsRondonopolis : Inherits WS
 
             Return True
         Catch e As Exception
-            msgError = If(TypeOf e Is TargetInvocationException AndAlso e.InnerException IsNot Nothing, e.InnerException.Message, e.Message)
+            msgError = RetornaMensagemExcecao(e)
             Return False
         End Try
     End Function

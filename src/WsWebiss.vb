@@ -186,7 +186,7 @@ Public Class WsWebiss
             ConsultaLoteRPS = True
         Catch ex As Exception
             ' The URL shows which endpoint failed. It is empty when the city was not recognised.
-            msgError = If(TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & " - Url:" & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & " - Url:" & UrlCidade
 
             ConsultaLoteRPS = False
         End Try
@@ -211,7 +211,7 @@ Public Class WsWebiss
 
             ConsultaNfse = True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & " - Url:" & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & " - Url:" & UrlCidade
 
             ConsultaNfse = False
         End Try
@@ -236,7 +236,7 @@ Public Class WsWebiss
 
             ConsultaNfseRPS = True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & " - Url:" & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & " - Url:" & UrlCidade
 
             ConsultaNfseRPS = False
         End Try
@@ -262,7 +262,7 @@ Public Class WsWebiss
 
             ConsultaSituacaoLoteRPS = True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & " - Url:" & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & " - Url:" & UrlCidade
 
             ConsultaSituacaoLoteRPS = False
         End Try
@@ -286,7 +286,7 @@ Public Class WsWebiss
 
             EnviarLoteRPS = True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & " - Url:" & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & " - Url:" & UrlCidade
 
             EnviarLoteRPS = False
         End Try
@@ -311,7 +311,7 @@ Public Class WsWebiss
 
             Cancelar = True
         Catch ex As Exception
-            msgError = If(TypeOf ex Is Reflection.TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message) & " - Url:" & UrlCidade
+            msgError = RetornaMensagemExcecao(ex) & " - Url:" & UrlCidade
 
             Cancelar = False
         End Try
