@@ -25,9 +25,9 @@ Public Class CertificatePicker
 	End Sub
 
 	Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOk.Click
-		' The grid row index is used as the position in store.Certificates, which holds only
-		' because rows are added in store order.
-		If DgCerts.CurrentRow IsNot Nothing AndAlso Not (DgCerts.CurrentRow.Index < 0) Then cert = store.Certificates(DgCerts.CurrentRow.Index)
+		' The table's rows are added in store order, so the position of the current row's data in the
+		' table is its position in store.Certificates, also after the grid is sorted.
+		If DgCerts.CurrentRow IsNot Nothing AndAlso Not (DgCerts.CurrentRow.Index < 0) Then cert = store.Certificates(DirectCast(DgCerts.DataSource, DataTable).Rows.IndexOf(DirectCast(DgCerts.CurrentRow.DataBoundItem, DataRowView).Row))
 		' OK reuses the cancel path so the store is closed and the form shut after a choice is
 		' taken.
 		BtnCancel_Click(sender, e)

@@ -16,6 +16,9 @@ openssl x509 -in tests/certificado/teste.pem -out "$W/teste.pem"
 openssl x509 -in tests/certificado/teste.pem -outform der -out "$W/teste.cer"
 certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null
 certmgr -add -c My "$W/teste.cer" > /dev/null
+# A second certificate, without key, so that the picker's list has an order to change.
+[ -f "$W/outro.cer" ] || openssl req -x509 -newkey rsa:2048 -nodes -keyout /dev/null -subj "/CN=OUTRA EMPRESA LTDA" -outform der -out "$W/outro.cer" 2> /dev/null
+certmgr -add -c My "$W/outro.cer" > /dev/null
 export NFSE_TEST_SERIAL=$(openssl x509 -in "$W/teste.pem" -noout -serial | cut -d= -f2)
 
 dotnet build example/Exemplo.vbproj -nologo -v q -o "$W/bin"

@@ -48,16 +48,18 @@ Public Class CertificadoTests
     End Sub
 
     ''' <summary>
-    ''' Drives the open picker from a timer: checks that it lists the store, picks the test
-    ''' certificate's row and presses the given button.
+    ''' Drives the open picker from a timer: checks that it lists the store, sorts the list by the
+    ''' name if asked (as a click on its header does) so that the test certificate's row moves, picks
+    ''' that row and presses the given button.
     ''' </summary>
-    Private Shared Function EscolherNoDialogo(ByVal botao As String) As CertificateSelector
+    Private Shared Function EscolherNoDialogo(ByVal botao As String, Optional ByVal ordenar As Boolean = False) As CertificateSelector
         Dim cs As New CertificateSelector()
         Dim store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
         store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadOnly)
         Dim certificados = store.Certificates.Cast(Of Security.Cryptography.X509Certificates.X509Certificate2)().ToList()
         Dim indice = certificados.FindIndex(Function(c) c.SerialNumber = Serial)
         Dim linhas = -1
+        Dim linha = indice
         Dim celulas() As Object = Nothing
         Using t As New Timer() With {.Interval = 200}
             AddHandler t.Tick, Sub()
@@ -66,14 +68,19 @@ Public Class CertificadoTests
                                    t.Stop()
                                    Dim grade = CType(f.Controls.Find("DgCerts", True)(0), DataGridView)
                                    linhas = grade.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
-                                   celulas = grade.Rows(indice).Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value).ToArray()
-                                   grade.CurrentCell = grade.Rows(indice).Cells(0)
+                                   Dim posicao = Function() grade.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value).EndsWith(":12345678000195")).Index
+                                   If ordenar Then grade.Sort(grade.Columns(0), ComponentModel.ListSortDirection.Ascending)
+                                   If ordenar AndAlso posicao() = indice Then grade.Sort(grade.Columns(0), ComponentModel.ListSortDirection.Descending)
+                                   linha = posicao()
+                                   celulas = grade.Rows(linha).Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value).ToArray()
+                                   grade.CurrentCell = grade.Rows(linha).Cells(0)
                                    CType(f.Controls.Find(botao, True)(0), Button).PerformClick()
                                End Sub
             t.Start()
             cs.WithUI_OLD()
         End Using
         Assert.Equal(certificados.Count, linhas)
+        Assert.Equal(ordenar, linha <> indice)
         Assert.Equal({"EMPRESA TESTE LTDA", "EMPRESA TESTE LTDA:12345678000195"}, celulas.Take(2).Cast(Of String)())
         Assert.Equal(certificados(indice).NotAfter, celulas(3))
         Return cs
@@ -82,6 +89,7 @@ Public Class CertificadoTests
     <Fact>
     Public Sub WithUI_OLD_OkDevolveALinhaEscolhida_CancelarNenhum()
         Assert.Equal(Serial, EscolherNoDialogo("BtnOk").GetSerialNumber())
+        Assert.Equal(Serial, EscolherNoDialogo("BtnOk", True).GetSerialNumber())
         Assert.Null(EscolherNoDialogo("BtnCancel").GetCertificate())
     End Sub
 
