@@ -2,8 +2,8 @@ Imports System.Web.Services.Protocols
 Imports System.ServiceModel
 
 ''' <summary>
-''' This service takes and returns typed objects instead of XML strings. Replies are turned into
-''' XML with Serializar before being stored in xmlOut.
+''' This service takes and returns typed objects instead of XML strings. xmlIn is read into the
+''' request object, and replies are turned into XML with Serializar before being stored in xmlOut.
 ''' </summary>
 Public Class WsVarginha
     Inherits WS
@@ -53,6 +53,7 @@ Public Class WsVarginha
         Dim oConsultaProtocoloOut As New br.com.etransparencia.nfe.SDT_ConsultaProtocoloOut
         Try
             SetupWS(methods)
+            oConsultaProtocoloIn = New System.Xml.Serialization.XmlSerializer(GetType(br.com.etransparencia.nfe.SDT_ConsultaProtocoloIn)).Deserialize(New IO.StringReader(xmlIn))
             oConsultaProtocoloOut = methods.CONSULTAPROTOCOLO(oConsultaProtocoloIn)
             xmlOut = Serializar(oConsultaProtocoloOut, GetType(br.com.etransparencia.nfe.SDT_ConsultaProtocoloOut))
             Return True
@@ -67,6 +68,7 @@ Public Class WsVarginha
         Dim oProcessarpsOut As New br.com.etransparencia.nfe.Sdt_ProcessarpsOut
         Try
             SetupWS(methods)
+            oProcessarpsIn = New System.Xml.Serialization.XmlSerializer(GetType(br.com.etransparencia.nfe.Sdt_ProcessarpsIn)).Deserialize(New IO.StringReader(xmlIn))
             oProcessarpsOut = methods.PROCESSARPS(oProcessarpsIn)
             xmlOut = Serializar(oProcessarpsOut, GetType(br.com.etransparencia.nfe.Sdt_ProcessarpsOut))
             Return True

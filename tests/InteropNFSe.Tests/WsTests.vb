@@ -104,12 +104,16 @@ Public Class WsTests
         Chamar("WsSigIss", True, "EnviarLoteRPS", "<tcDescricaoRps><ccm>123</ccm><cnpj>{id}</cnpj><senha>senha</senha></tcDescricaoRps>")
     End Sub
 
-    <Fact>
-    Public Sub Varginha_DevolveORetornoSerializado()
+    <Theory>
+    <InlineData("EnviarLoteRPS", "<Sdt_ProcessarpsIn><SDTRPS xmlns=""NFe""><Ano>{id}</Ano></SDTRPS></Sdt_ProcessarpsIn>", "<Sdt_ProcessarpsOut")>
+    <InlineData("ConsultaSituacaoLoteRPS", "<SDT_ConsultaProtocoloIn><Protocolo xmlns=""NFe"">{id}</Protocolo></SDT_ConsultaProtocoloIn>", "<SDT_ConsultaProtocoloOut")>
+    Public Sub Varginha_LeOPedidoEDevolveORetornoSerializado(ByVal metodo As String, ByVal xml As String, ByVal retorno As String)
         Using uc As New UCNFSe()
             Dim ws = Criar("WsVarginha", uc)
-            Assert.True(ws.EnviarLoteRPS(Lote), ws.msgError)
-            Assert.Contains("<Sdt_ProcessarpsOut", ws.xmlOut)
+            Dim id = Guid.NewGuid().ToString("N")
+            Assert.True(CallByName(ws, metodo, CallType.Method, xml.Replace("{id}", id)), ws.msgError)
+            Assert.Contains(retorno, ws.xmlOut)
+            Assert.Contains(id, ws.xmlOut)
         End Using
     End Sub
 
