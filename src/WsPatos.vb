@@ -9,6 +9,9 @@ Public Class WsPatos
 
     Private methods As Object
 
+    ' Values come with a point, which is made a comma and read as pt-BR whatever the host's culture.
+    Private ReadOnly culturaBR As New Globalization.CultureInfo("pt-BR")
+
 #Region "Privates"
 
 #Region "Multiplos Serviços"
@@ -89,7 +92,7 @@ Public Class WsPatos
         a_rps(0).tipoIdentSpecified = True
         a_rps(0).tipoRPSSpecified = True
 
-        a_rps(0).aliq = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "aliq").Replace(".", ","))
+        a_rps(0).aliq = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "aliq").Replace(".", ","), culturaBR)
         a_rps(0).bairro = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "bairro")
         a_rps(0).cep = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "cep")
         a_rps(0).cidade = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "cidade")
@@ -121,21 +124,21 @@ Public Class WsPatos
         a_rps(0).uf = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "uf")
         a_rps(0).ufServ = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "ufServ")
 
-        a_rps(0).vlCOFINS = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCOFINS").Replace(".", ","))
+        a_rps(0).vlCOFINS = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCOFINS").Replace(".", ","), culturaBR)
         If a_rps(0).vlCOFINS > 0 Then a_rps(0).vlCOFINSSpecified = True
-        a_rps(0).vlCSLL = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCSLL").Replace(".", ","))
+        a_rps(0).vlCSLL = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCSLL").Replace(".", ","), culturaBR)
         If a_rps(0).vlCSLL > 0 Then a_rps(0).vlCSLLSpecified = True
-        a_rps(0).vlDeducoes = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlDeducoes").Replace(".", ","))
+        a_rps(0).vlDeducoes = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlDeducoes").Replace(".", ","), culturaBR)
         If a_rps(0).vlDeducoes > 0 Then a_rps(0).vlDeducoesSpecified = True
-        a_rps(0).vlINSS = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlINSS").Replace(".", ","))
+        a_rps(0).vlINSS = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlINSS").Replace(".", ","), culturaBR)
         If a_rps(0).vlINSS <> 0 Then a_rps(0).vlINSSSpecified = True
-        a_rps(0).vlIR = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlIR").Replace(".", ","))
+        a_rps(0).vlIR = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlIR").Replace(".", ","), culturaBR)
         If a_rps(0).vlIR > 0 Then a_rps(0).vlIRSpecified = True
-        a_rps(0).vlImposto = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlImposto").Replace(".", ","))
+        a_rps(0).vlImposto = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlImposto").Replace(".", ","), culturaBR)
         If a_rps(0).vlImposto > 0 Then a_rps(0).vlImpostoSpecified = True
-        a_rps(0).vlPIS = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlPIS").Replace(".", ","))
+        a_rps(0).vlPIS = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlPIS").Replace(".", ","), culturaBR)
         If a_rps(0).vlPIS > 0 Then a_rps(0).vlPISSpecified = True
-        a_rps(0).vlServicos = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlServicos").Replace(".", ","))
+        a_rps(0).vlServicos = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlServicos").Replace(".", ","), culturaBR)
         If a_rps(0).vlServicos > 0 Then a_rps(0).vlServicosSpecified = True
 
         Return a_rps
@@ -172,7 +175,7 @@ Public Class WsPatos
             a_rps(0).tipoIdentSpecified = True
             a_rps(0).tipoRPSSpecified = True
 
-            a_rps(0).aliq = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "aliq").Replace(".", ","))
+            a_rps(0).aliq = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "aliq").Replace(".", ","), culturaBR)
 
             If a_rps(0).aliq > 0 Then a_rps(0).aliqSpecified = True Else a_rps(0).aliqSpecified = False
 
@@ -211,21 +214,21 @@ Public Class WsPatos
             a_rps(0).uf = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "uf")
             a_rps(0).ufServ = sX.ObterValorTagXml(xmlIn, "aRPSInfo", "ufServ")
 
-            a_rps(0).vlCOFINS = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCOFINS").Replace(".", ","))
+            a_rps(0).vlCOFINS = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCOFINS").Replace(".", ","), culturaBR)
             If a_rps(0).vlCOFINS > 0 Then a_rps(0).vlCOFINSSpecified = True
-            a_rps(0).vlCSLL = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCSLL").Replace(".", ","))
+            a_rps(0).vlCSLL = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlCSLL").Replace(".", ","), culturaBR)
             If a_rps(0).vlCSLL > 0 Then a_rps(0).vlCSLLSpecified = True
-            a_rps(0).vlDeducoes = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlDeducoes").Replace(".", ","))
+            a_rps(0).vlDeducoes = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlDeducoes").Replace(".", ","), culturaBR)
             If a_rps(0).vlDeducoes > 0 Then a_rps(0).vlDeducoesSpecified = True
-            a_rps(0).vlINSS = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlINSS").Replace(".", ","))
+            a_rps(0).vlINSS = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlINSS").Replace(".", ","), culturaBR)
             If a_rps(0).vlINSS <> 0 Then a_rps(0).vlINSSSpecified = True
-            a_rps(0).vlIR = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlIR").Replace(".", ","))
+            a_rps(0).vlIR = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlIR").Replace(".", ","), culturaBR)
             If a_rps(0).vlIR > 0 Then a_rps(0).vlIRSpecified = True
-            a_rps(0).vlImposto = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlImposto").Replace(".", ","))
+            a_rps(0).vlImposto = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlImposto").Replace(".", ","), culturaBR)
             If a_rps(0).vlImposto > 0 Then a_rps(0).vlImpostoSpecified = True
-            a_rps(0).vlPIS = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlPIS").Replace(".", ","))
+            a_rps(0).vlPIS = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlPIS").Replace(".", ","), culturaBR)
             If a_rps(0).vlPIS > 0 Then a_rps(0).vlPISSpecified = True
-            a_rps(0).vlServicos = CDbl(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlServicos").Replace(".", ","))
+            a_rps(0).vlServicos = Double.Parse(sX.ObterValorTagXml(xmlIn, "aRPSInfo", "vlServicos").Replace(".", ","), culturaBR)
             If a_rps(0).vlServicos > 0 Then a_rps(0).vlServicosSpecified = True
         Catch ex As Exception
             Throw New Exception(ex.Message & " Tag:" & sX.sTagAtual)

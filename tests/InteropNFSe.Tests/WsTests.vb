@@ -117,6 +117,32 @@ Public Class WsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The amounts come with a point: a host whose culture reads the comma as a group separator
+    ''' must send the same values (the stand-in's code is computed from the request).
+    ''' </summary>
+    <Fact>
+    Public Sub Patos_EnviaOsMesmosValoresEmQualquerCultura()
+        Dim rps = "<ProcessaRPS><senha>s</senha><InsMunicipal>123</InsMunicipal><versao>1</versao><aRPSInfo><aliq>2.5</aliq><codAtiv>1</codAtiv><competencia>202612</competencia><convenio>0</convenio><dtEmissaoRPS>20261201</dtEmissaoRPS><identTomador>1</identTomador><numRPS>1</numRPS><sitRPS>1</sitRPS><tipoIdent>1</tipoIdent><tipoRPS>1</tipoRPS><tipoRecol>1</tipoRecol>" &
+                  "<vlCOFINS>0</vlCOFINS><vlCSLL>0</vlCSLL><vlDeducoes>0</vlDeducoes><vlINSS>0</vlINSS><vlIR>0</vlIR><vlImposto>0</vlImposto><vlPIS>0</vlPIS><vlServicos>100.5</vlServicos></aRPSInfo></ProcessaRPS>"
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Dim retornos As New List(Of String)
+        Try
+            For Each nome In {"pt-BR", "en-US"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(nome)
+                Using uc As New UCNFSe()
+                    Dim ws = Criar("PATOSDEMINAS", uc)
+                    ws.isHomologacao = False
+                    Assert.True(ws.EnviarLoteRpsPatos(rps), ws.msgError)
+                    retornos.Add(ws.xmlOut)
+                End Using
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(retornos(0), retornos(1))
+    End Sub
+
     <Fact>
     Public Sub Patos_CancelamentoRecusadoTrazAMensagemDoServico()
         Using uc As New UCNFSe()
