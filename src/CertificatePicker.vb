@@ -79,6 +79,8 @@ Public Class CertificatePicker
 
 	Private Function FormatIssuer(ByVal value As String) As String
 		Dim cnPos As Integer = value.IndexOf("CN=")
+		' An issuer without a common name is shown whole.
+		If cnPos < 0 Then Return value
 		Dim commaPos As Integer = value.IndexOf(",", cnPos)
 		If commaPos < 0 Then
 			Return Mid(value, cnPos + 4)

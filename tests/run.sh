@@ -16,8 +16,9 @@ openssl x509 -in tests/certificado/teste.pem -out "$W/teste.pem"
 openssl x509 -in tests/certificado/teste.pem -outform der -out "$W/teste.cer"
 certmgr -importKey -c -p 1234 My "$W/teste.pfx" > /dev/null
 certmgr -add -c My "$W/teste.cer" > /dev/null
-# A second certificate, without key, so that the picker's list has an order to change.
-[ -f "$W/outro.cer" ] || openssl req -x509 -newkey rsa:2048 -nodes -keyout /dev/null -subj "/CN=OUTRA EMPRESA LTDA" -outform der -out "$W/outro.cer" 2> /dev/null
+# A second certificate, without key and without a common name, so that the picker's list has an
+# order to change and an issuer that names no CN.
+[ -f "$W/outro.cer" ] || openssl req -x509 -newkey rsa:2048 -nodes -keyout /dev/null -subj "/O=OUTRA EMPRESA LTDA" -outform der -out "$W/outro.cer" 2> /dev/null
 certmgr -add -c My "$W/outro.cer" > /dev/null
 export NFSE_TEST_SERIAL=$(openssl x509 -in "$W/teste.pem" -noout -serial | cut -d= -f2)
 
